@@ -1,0 +1,237 @@
+Imports System.ComponentModel
+Imports GallaTor.Winforms.KryptonToolkit.Controls
+Imports Lordaren.Progs.Objets.Security
+
+Namespace Forms.Security
+''' <summary>
+''' Screen that moves profiles between the available list and the list assigned to one user.
+''' Construct it with the service provider, then pass the user to InitUser.
+''' </summary>
+Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonToolkit.Forms.BaseForm
+
+#Region " PROPERTIES "
+
+    ''' <summary>
+    ''' Selects the column set in CreateColums: Disponible for the Profil grid, Selectionne for the
+    ''' AffectationUsers grid.
+    ''' </summary>
+    Private Enum GridEnum As Integer
+        Disponible = 0
+        Selectionne = 1
+    End Enum
+
+#End Region
+
+#Region " EVENEMENTS "
+
+    Public Event UserUpdated As EventHandler(Of RegisteredUserUpdatedEventArgs)
+
+    Private Sub OnUserUpdated(e As RegisteredUserUpdatedEventArgs)
+        RaiseEvent UserUpdated(Me, e)
+
+    End Sub
+
+#End Region
+
+#Region " CONSTRUCTORS "
+
+    Public Sub New(services As IServiceProvider)
+        MyBase.New(services)
+
+        InitializeComponent()
+
+    End Sub
+
+    ''' <summary>
+    ''' Initialise l'écran de mise à jour des droits d'un utilisateur.
+    ''' </summary>
+    Public Sub InitUser(user As RegisteredUser)
+        ' Call this before the form is shown. Loading stays suspended until FormLoaded clears the
+        ' flag and calls LoadElements.
+        ArgumentNullException.ThrowIfNull(user, "user")
+
+        _BSuspendDataLoading = True
+        _BAllowClosing = False
+
+        _User = user
+        CreateColums(dGrid_ElementsDispo, GridEnum.Disponible)
+        CreateColums(dGrid_ElementsRattachees, GridEnum.Selectionne)
+
+        dBindUser.DataSource = _User
+
+    End Sub
+
+    Private Sub Me_FormLoaded(sender As Object, ByVal e As EventArgs) Handles MyBase.FormLoaded
+        CursorSetDefaut()
+        _BSuspendDataLoading = False
+        LoadElements()
+
+    End Sub
+
+    Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+
+    End Sub
+
+    Private Sub btnAjouterDroit_Click(sender As Object, e As EventArgs) Handles btnAjouterDroit.Click
+        AjouterElement()
+
+    End Sub
+
+    Private Sub btnRetirerDroit_Click(sender As Object, e As EventArgs) Handles btnRetirerDroit.Click
+        RetirerElement()
+
+    End Sub
+
+    Private Sub btnRetirerTout_Click(sender As Object, e As EventArgs) Handles btnRetirerTout.Click
+        RetirerTout()
+
+    End Sub
+
+    Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
+
+    End Sub
+
+    Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
+
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicking a row does the same as the matching button.
+    ''' </summary>
+    Private Sub dGrid_ElementsDispo_DoubleClick(sender As Object, e As EventArgs) Handles dGrid_ElementsDispo.DoubleClick
+        AjouterElement()
+
+    End Sub
+
+    Private Sub dGrid_ElementsRattachees_DoubleClick(sender As Object, e As EventArgs) Handles dGrid_ElementsRattachees.DoubleClick
+        RetirerElement()
+
+    End Sub
+
+    Private Sub dGrid_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dGrid_ElementsDispo.DataError, dGrid_ElementsRattachees.DataError
+        ' Only errors raised while a cell is being displayed are cancelled; errors from other
+        ' contexts keep the grid's default handling.
+        If (e.Context = DataGridViewDataErrorContexts.Display) Then
+            e.Cancel = True
+        End If
+
+    End Sub
+
+#End Region
+
+#Region " METHODES "
+
+    Private Sub MajAffiche()
+        btnAjouterDroit.Enabled = False
+        btnRetirerDroit.Enabled = False
+        btnRetirerTout.Enabled = False
+        btnAnnuler.Enabled = False
+        btnEnregistrer.Enabled = False
+
+    End Sub
+
+    Protected Overrides Sub OnCompteElements(ByVal e As System.EventArgs)
+        MyBase.OnCompteElements(e)
+
+        ' Both counts are read from the binding sources, for example "Nb profils disponibles : 5 -
+        ' Nb profils rattachés : 2".
+        StatusSetInfo(GallaTor.UI.Core.FormIcons.Information, "Nb profils disponibles : {0} - Nb profils rattachés : {1}", dBindElementsDispo.Count, dBindElementsRattaches.Count)
+        MajAffiche()
+        CursorSetDefaut()
+
+    End Sub
+
+    Private Sub AjouterElement()
+        If _User Is Nothing Then Exit Sub
+        Dim eltDispo As Profil = CType(dBindElementsDispo.Current, Profil)
+        ' Current is Nothing when the available list is empty, so the add is silently skipped.
+        If eltDispo Is Nothing Then Exit Sub
+
+        ' eltDispo is captured before the removal below, so the new assignment still points to the
+        ' chosen profile after it leaves _ElementsDispo.
+        Dim eltSelect As New AffectationUsers(_User, eltDispo)
+        _ElementsSelect.Add(eltSelect)
+        ' Profiles are matched by ObjectId, not by reference. Only the first match is removed, and
+        ' Exit For also stops the loop before RemoveAt shifts the items still to be visited.
+        For i As Integer = 0 To _ElementsDispo.Count - 1
+            If _ElementsDispo(i).ObjectId = eltDispo.ObjectId Then
+                _ElementsDispo.RemoveAt(i)
+                Exit For
+            End If
+        Next
+
+        CompteElements()
+
+    End Sub
+
+    Private Sub RetirerElement()
+        CompteElements()
+
+    End Sub
+
+    Private Sub RetirerTout()
+        CompteElements()
+
+    End Sub
+
+    ' Configuration des colonnes affichées dans les grids.
+    Private Shared Sub CreateColums(ByVal dGrid As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView, ByVal gr As GridEnum)
+        dGrid.ClearGeneratedColumns(False)
+        Dim dCol As New GallaTor.UI.Core.DataFieldInfoCollection
+
+        Select Case gr
+            Case GridEnum.Disponible
+                dCol.Add("Application", 150, "NomApplication", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+                dCol.Add("Profil", 150, "NomProfil", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+                dCol.Add("Description", 300, "Description", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+
+            Case GridEnum.Selectionne
+                ' The attached grid is bound to AffectationUsers, so its property names differ
+                ' from Profil's even though the column headers are the same.
+                dCol.Add("Application", 150, "NomApplicationProfil", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+                dCol.Add("Profil", 150, "NomProfil", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+                dCol.Add("Description", 300, "DescriptionProfil", True, True, GallaTor.UI.Core.FieldSortMode.Automatic, GallaTor.UI.Core.FieldVisualType.Text)
+
+        End Select
+        dGrid.GenerateColumns(dCol)
+
+    End Sub
+
+    Protected Overrides Sub BeginExecQueryAction(ByVal e As GallaTor.Data.BeginExecQueryEventArgs)
+        MyBase.BeginExecQueryAction(e)
+
+        StatusSetInfo(GallaTor.UI.Core.FormIcons.Loupe, "Recherche des profils rattachables ...")
+
+    End Sub
+
+    Protected Overrides Sub BeginLoadDataAction(ByVal e As GallaTor.Data.BeginLoadDataEventArgs)
+        MyBase.BeginLoadDataAction(e)
+
+        StatusSetInfo(GallaTor.UI.Core.FormIcons.Import, "Chargement des profils rattachables ...")
+
+    End Sub
+
+    Private Sub dBind_RecusRattachees_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
+        MajAffiche()
+
+    End Sub
+
+    Private Sub dBindCommandesEnCours_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
+        MajAffiche()
+
+    End Sub
+
+#End Region
+
+#Region " VARIABLES "
+
+    Private _ElementsDispo As BindingList(Of Profil)
+    Private _ElementsSelect As BindingList(Of AffectationUsers)
+    Private _User As RegisteredUser
+    Private _BSuspendDataLoading As Boolean
+    Private _BAllowClosing As Boolean
+
+#End Region
+
+End Class
+End Namespace
