@@ -14,7 +14,7 @@ Namespace Controls
     ''' Repr�sente un s�lecteur de d�partement
     ''' </summary>
     <Designer(GetType(DepartementSelectorDesigner))>
-    <DefaultEvent(NameOf(DepartementChanged))>
+    <DefaultEvent(NameOf(DepartementSelector.DepartementChanged))>
     Public NotInheritable Class DepartementSelector
         Inherits KryptonUserControl
 #Region "Impl�mentations"
@@ -272,7 +272,7 @@ Namespace Controls
         ''' an empty combo.
         ''' </summary>
         Sub InitializeFromList(ByVal depts As IEnumerable(Of Departement))
-            ArgumentNullException.ThrowIfNull(depts, NameOf(depts))
+            If depts Is Nothing Then Throw New ArgumentNullException(NameOf(depts))
 
             Dim deptItems As New DepartementComboItemCollection
 
@@ -330,7 +330,7 @@ Namespace Controls
         ''' one NonDefini entry, so the combo is never left empty.
         ''' </summary>
         Sub InitializeFromOrganisme(ByVal orga As Organisme)
-            ArgumentNullException.ThrowIfNull(orga, NameOf(orga))
+            If orga Is Nothing Then Throw New ArgumentNullException(NameOf(orga))
 
             Dim deptItems As DepartementComboItemCollection
             Dim deptSelect As Departement

@@ -1,0 +1,20 @@
+' Stand-in for the Krypton.Toolkit library, built on plain Windows Forms controls.
+' KryptonCheckBox is a CheckBox; Values.Text is its Text.
+
+Namespace Krypton.Toolkit
+
+    Public Class KryptonCheckBox
+        Inherits CheckBox
+
+        Public Sub New()
+            AutoSize = True
+            Values = New LabelValues(Me)
+        End Sub
+
+        Public ReadOnly Property Values As LabelValues
+
+        Public Property LabelStyle As LabelStyle
+
+    End Class
+
+End Namespace

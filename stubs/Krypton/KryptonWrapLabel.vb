@@ -1,0 +1,13 @@
+' Stand-in for the Krypton.Toolkit library, built on plain Windows Forms controls.
+' KryptonWrapLabel is a Label.
+
+Namespace Krypton.Toolkit
+
+    Public Class KryptonWrapLabel
+        Inherits Label
+
+        Public Property LabelStyle As LabelStyle
+
+    End Class
+
+End Namespace
