@@ -27,19 +27,37 @@ Namespace Example
             Dim services As New ServiceCollection()
             services.AddSingleton(New GestIpgRuntimeSettings With {.User = user})
             services.AddSingleton(Of ITiersLoader, TiersLoader)()
+            Screens.AddServices(services)
             Dim provider As IServiceProvider = services.BuildServiceProvider()
             KryptonUserControl.Services = provider
             Return provider
         End Function
 
+        ''' <summary>The selectors window for no name; else the screen that Screens.Open[name] opens.</summary>
         Public Function OpenScreen(name As String, services As IServiceProvider) As Form
-            Select Case name
-                Case "" : Return New SelectorsForm()
-            End Select
-            Throw New ArgumentException("Unknown screen: " & name, NameOf(name))
+            If name = String.Empty Then Return New SelectorsForm()
+            Dim opener = GetType(Screens).GetMethod("Open" & name)
+            If opener Is Nothing Then Throw New ArgumentException("Unknown screen: " & name, NameOf(name))
+            Return DirectCast(opener.Invoke(Nothing, {services}), Form)
         End Function
 
     End Module
+
+    ''' <summary>The services and screens of each part of the library.</summary>
+    Partial Public NotInheritable Class Screens
+
+        Friend Shared Sub AddServices(services As IServiceCollection)
+            AddSecurityServices(services)
+            AddEditionServices(services)
+        End Sub
+
+        Partial Private Shared Sub AddSecurityServices(services As IServiceCollection)
+        End Sub
+
+        Partial Private Shared Sub AddEditionServices(services As IServiceCollection)
+        End Sub
+
+    End Class
 
     ''' <summary>The five selectors, wired as a caller would.</summary>
     Public Class SelectorsForm
