@@ -46,7 +46,7 @@ Friend Module Fixture
         Dim frm As New Form With {.ShowInTaskbar = False}
         frm.Controls.Add(ctl)
         frm.Show()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         Return ctl
     End Function
 
@@ -57,11 +57,11 @@ Friend Module Fixture
     ''' <summary>Answers the next modal window (a message box) by closing it, and returns its text.</summary>
     Friend Function CloseNextModal() As Func(Of String)
         Dim seen As String = Nothing
-        Dim known = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim known = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) Not known.Contains(f) AndAlso f.Modal)
+                Dim modal = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) Not known.Contains(f) AndAlso f.Modal)
                 If modal Is Nothing Then Exit Sub
                 timer.Stop()
                 seen = String.Join(" ", modal.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & modal.Text

@@ -146,13 +146,12 @@ Namespace GallaTor.Winforms.KryptonToolkit.Forms
         End Sub
 
         Public Overloads Function ShowDialog(position As InitialFormPosition, owner As IWin32Window) As DialogResult
-            If position = InitialFormPosition.CenterParent Then
-                StartPosition = FormStartPosition.CenterParent
-            Else
-                Dim area = Screen.FromHandle(owner.Handle).WorkingArea
-                StartPosition = FormStartPosition.Manual
-                Location = New Point(area.Left + (area.Width - Width) \ 2, area.Top + (area.Height - Height) \ 2)
-            End If
+            ' Centred on the owner or on its screen, and kept inside the screen's working area.
+            Dim area = Screen.FromHandle(owner.Handle).WorkingArea
+            Dim parent = Control.FromHandle(owner.Handle)
+            Dim around = If(position = InitialFormPosition.CenterParent AndAlso parent IsNot Nothing, parent.Bounds, area)
+            StartPosition = FormStartPosition.Manual
+            Location = New Point(Math.Max(area.Left, around.Left + (around.Width - Width) \ 2), Math.Max(area.Top, around.Top + (around.Height - Height) \ 2))
             Return ShowDialog(owner)
         End Function
 

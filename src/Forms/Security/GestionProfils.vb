@@ -169,6 +169,15 @@ Public NotInheritable Class GestionProfils
 
 #Region "   M�thodes overrides   "
 
+	Private Sub LoadProfils()
+		_Profils = New ProfilCollection
+		ConnectBaseFormEvents(_Profils)
+		_Profils.LoadProfils(_Appl)
+		DisconnectBaseFormEvents(_Profils)
+		dBindProfils.DataSource = _Profils
+		CompteElements()
+	End Sub
+
 	Private Sub ResetProfils()
 		' Binding to the type keeps the grid's schema with no rows, so Current is Nothing and the
 		' edit buttons turn off in the recount.

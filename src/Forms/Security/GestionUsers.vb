@@ -138,6 +138,15 @@ Public NotInheritable Class GestionUsers
 
     End Sub
 
+    Private Sub LoadUsers()
+        _Users = New Objets.Security.RegisteredUserCollection
+        ConnectBaseFormEvents(_Users)
+        _Users.LoadUsers()
+        DisconnectBaseFormEvents(_Users)
+        dBindUtilisateurs.DataSource = _Users
+        CompteElements()
+    End Sub
+
     Private Sub ResetUsers()
         ' Binding to the type keeps the column schema with zero rows.
         dBindUtilisateurs.DataSource = GetType(Objets.Security.RegisteredUser)

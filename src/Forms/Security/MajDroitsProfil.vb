@@ -118,9 +118,18 @@ Public NotInheritable Class MajDroitsProfil
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
 
+        Me.Close()
+
     End Sub
 
     Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
+
+        ' Un nouveau profil n'a pas encore d'IdProfil : il est ajouté à la liste, sinon mis à jour.
+        Dim action As ActionRealiseSurObjet = If(Me._Profil.IdProfil = 0, ActionRealiseSurObjet.Ajout, ActionRealiseSurObjet.Update)
+        Me._Profil.Save()
+        AffectationDroit.Save(Me._Profil, Me._ElementsSelect)
+        Me.OnProfilUpdated(New ProfilUpdatedEventArgs(Me._Profil, action))
+        Me.Close()
 
     End Sub
 
@@ -148,12 +157,12 @@ Public NotInheritable Class MajDroitsProfil
 
     Private Sub MajAffiche()
 
-        Me.btnAjouterDroit.Enabled = False
-        Me.btnRetirerDroit.Enabled = False
-        Me.btnRetirerTout.Enabled = False
+        Me.btnAjouterDroit.Enabled = Me.dBindElementsDispo.Current IsNot Nothing
+        Me.btnRetirerDroit.Enabled = Me.dBindElementsRattaches.Current IsNot Nothing
+        Me.btnRetirerTout.Enabled = Me.dBindElementsRattaches.Count > 0
 
-        Me.btnAnnuler.Enabled = False
-        Me.btnEnregistrer.Enabled = False
+        Me.btnAnnuler.Enabled = Me._ElementsSelect IsNot Nothing
+        Me.btnEnregistrer.Enabled = Me._ElementsSelect IsNot Nothing
 
 
     End Sub
@@ -164,6 +173,25 @@ Public NotInheritable Class MajDroitsProfil
         Me.StatusSetInfo(FormIcons.Information, "Nb droits disponibles : {0} - Nb droits rattachés : {1}", Me.dBindElementsDispo.Count, Me.dBindElementsRattaches.Count)
         Me.MajAffiche()
         Me.CursorSetDefaut()
+
+    End Sub
+
+    Private Sub LoadElements()
+
+        If Me._BSuspendDataLoading OrElse Me._Profil Is Nothing Then Exit Sub
+
+        ' Les droits rattachables sont ceux que le profil n'a pas encore.
+        Dim droits As New TypeDroitCollection()
+        Me.ConnectBaseFormEvents(droits)
+        droits.LoadRattachables(Me._Profil)
+        Me.DisconnectBaseFormEvents(droits)
+
+        Me._ElementsDispo = droits
+        Me._ElementsSelect = AffectationDroit.GetAffectations(Me._Profil)
+        Me.dBindElementsDispo.DataSource = Me._ElementsDispo
+        Me.dBindElementsRattaches.DataSource = Me._ElementsSelect
+
+        MyBase.CompteElements()
 
     End Sub
 
@@ -194,11 +222,22 @@ Public NotInheritable Class MajDroitsProfil
 
     Private Sub RetirerElement()
 
+        Dim aff As AffectationDroit = DirectCast(Me.dBindElementsRattaches.Current, AffectationDroit)
+        If aff Is Nothing Then Exit Sub
+        ' Le droit retiré redevient disponible.
+        Me._ElementsDispo.Add(aff.TypeDroit)
+        Me._ElementsSelect.Remove(aff)
+
         MyBase.CompteElements()
 
     End Sub
 
     Private Sub RetirerTout()
+
+        For Each aff As AffectationDroit In Me._ElementsSelect
+            Me._ElementsDispo.Add(aff.TypeDroit)
+        Next
+        Me._ElementsSelect.Clear()
 
         MyBase.CompteElements()
 

@@ -48,7 +48,7 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
     Public Sub InitUser(user As RegisteredUser)
         ' Call this before the form is shown. Loading stays suspended until FormLoaded clears the
         ' flag and calls LoadElements.
-        ArgumentNullException.ThrowIfNull(user, "user")
+        If user Is Nothing Then Throw New ArgumentNullException("user")
 
         _BSuspendDataLoading = True
         _BAllowClosing = False
@@ -88,10 +88,14 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
     End Sub
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
+        Me.Close()
 
     End Sub
 
     Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
+        AffectationUsers.Save(_User, _ElementsSelect)
+        OnUserUpdated(New RegisteredUserUpdatedEventArgs(_User, GallaTor.Objets.Core.ActionRealiseSurObjet.Update))
+        Me.Close()
 
     End Sub
 
@@ -122,11 +126,11 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
 #Region " METHODES "
 
     Private Sub MajAffiche()
-        btnAjouterDroit.Enabled = False
-        btnRetirerDroit.Enabled = False
-        btnRetirerTout.Enabled = False
-        btnAnnuler.Enabled = False
-        btnEnregistrer.Enabled = False
+        btnAjouterDroit.Enabled = dBindElementsDispo.Current IsNot Nothing
+        btnRetirerDroit.Enabled = dBindElementsRattaches.Current IsNot Nothing
+        btnRetirerTout.Enabled = dBindElementsRattaches.Count > 0
+        btnAnnuler.Enabled = _ElementsSelect IsNot Nothing
+        btnEnregistrer.Enabled = _ElementsSelect IsNot Nothing
 
     End Sub
 
@@ -138,6 +142,25 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
         StatusSetInfo(GallaTor.UI.Core.FormIcons.Information, "Nb profils disponibles : {0} - Nb profils rattachés : {1}", dBindElementsDispo.Count, dBindElementsRattaches.Count)
         MajAffiche()
         CursorSetDefaut()
+
+    End Sub
+
+    Private Sub LoadElements()
+        If _BSuspendDataLoading OrElse _User Is Nothing Then Exit Sub
+
+        ' Les profils rattachables sont ceux de l'application qui ne sont pas encore affectés.
+        Dim Config = Microsoft.Extensions.DependencyInjection.ServiceProviderServiceExtensions.GetRequiredService(Of GallaTor.Config.ApplicationRuntimeSettings)(Services)
+        Dim profils As New ProfilCollection
+        ConnectBaseFormEvents(profils)
+        profils.LoadRattachables(Config.GetApplicationModel, _User)
+        DisconnectBaseFormEvents(profils)
+
+        _ElementsDispo = profils
+        _ElementsSelect = AffectationUsers.GetAffectations(_User)
+        dBindElementsDispo.DataSource = _ElementsDispo
+        dBindElementsRattaches.DataSource = _ElementsSelect
+
+        CompteElements()
 
     End Sub
 
@@ -165,11 +188,24 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
     End Sub
 
     Private Sub RetirerElement()
+        Dim eltSelect As AffectationUsers = CType(dBindElementsRattaches.Current, AffectationUsers)
+        ' Current is Nothing when the attached list is empty, so the removal is silently skipped.
+        If eltSelect Is Nothing Then Exit Sub
+
+        ' Le profil retiré redevient disponible.
+        _ElementsDispo.Add(eltSelect.Profil)
+        _ElementsSelect.Remove(eltSelect)
+
         CompteElements()
 
     End Sub
 
     Private Sub RetirerTout()
+        For Each eltSelect In _ElementsSelect
+            _ElementsDispo.Add(eltSelect.Profil)
+        Next
+        _ElementsSelect.Clear()
+
         CompteElements()
 
     End Sub

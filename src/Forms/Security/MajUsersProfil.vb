@@ -48,7 +48,7 @@ Public NotInheritable Class MajUsersProfil
     ''' <param name="prof">Profil à modifier</param>
     Public Sub InitProfil(prof As Profil)
 
-        ArgumentNullException.ThrowIfNull(prof, NameOf(prof))
+        If prof Is Nothing Then Throw New ArgumentNullException(NameOf(prof))
 
         ' Loading stays suspended until FormLoaded, so InitProfil must be called before the form
         ' is shown.
@@ -94,10 +94,14 @@ Public NotInheritable Class MajUsersProfil
     End Sub
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
+        Me.Close()
 
     End Sub
 
     Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
+        AffectationUsers.Save(Me._Profil, Me._ElementsSelect)
+        Me.OnProfilUpdated(New ProfilUpdatedEventArgs(Me._Profil, GallaTor.Objets.Core.ActionRealiseSurObjet.Update))
+        Me.Close()
 
     End Sub
 
@@ -120,12 +124,12 @@ Public NotInheritable Class MajUsersProfil
     End Sub
 
     Private Sub MajAffiche()
-        Me.btnAjouterDroit.Enabled = False
-        Me.btnRetirerDroit.Enabled = False
-        Me.btnRetirerTout.Enabled = False
+        Me.btnAjouterDroit.Enabled = dBindElementsDispo.Current IsNot Nothing
+        Me.btnRetirerDroit.Enabled = dBindElementsRattaches.Current IsNot Nothing
+        Me.btnRetirerTout.Enabled = dBindElementsRattaches.Count > 0
 
-        Me.btnAnnuler.Enabled = False
-        Me.btnEnregistrer.Enabled = False
+        Me.btnAnnuler.Enabled = Me._ElementsSelect IsNot Nothing
+        Me.btnEnregistrer.Enabled = Me._ElementsSelect IsNot Nothing
 
     End Sub
     Protected Overrides Sub OnCompteElements(e As EventArgs)
@@ -138,6 +142,23 @@ Public NotInheritable Class MajUsersProfil
         Me.CursorSetDefaut()
     End Sub
 
+
+    Private Sub LoadElements()
+        If _BSuspendDataLoading OrElse Me._Profil Is Nothing Then Exit Sub
+
+        ' Les utilisateurs rattachables sont ceux qui n'ont pas encore ce profil.
+        Dim users As New RegisteredUserCollection()
+        Me.ConnectBaseFormEvents(users)
+        users.LoadRattachables(Me._Profil)
+        Me.DisconnectBaseFormEvents(users)
+
+        Me._ElementsDispo = users
+        Me._ElementsSelect = AffectationUsers.GetAffectations(Me._Profil)
+        dBindElementsDispo.DataSource = Me._ElementsDispo
+        dBindElementsRattaches.DataSource = Me._ElementsSelect
+
+        Me.CompteElements()
+    End Sub
 
     ''' <summary>
     ''' Permet d'affecter les élééments selectionné
@@ -181,10 +202,24 @@ Public NotInheritable Class MajUsersProfil
     End Sub
 
     Private Sub RetirerElement()
+        Dim aff = CType(Me.dBindElementsRattaches.Current, AffectationUsers)
+        If aff Is Nothing Then
+            Exit Sub
+        End If
+
+        ' L'utilisateur retiré redevient disponible
+        Me._ElementsDispo.Add(aff.User)
+        Me._ElementsSelect.Remove(aff)
+
         Me.CompteElements()
     End Sub
 
     Private Sub RetirerTout()
+        For Each aff In Me._ElementsSelect
+            Me._ElementsDispo.Add(aff.User)
+        Next
+        Me._ElementsSelect.Clear()
+
         Me.CompteElements()
     End Sub
 
