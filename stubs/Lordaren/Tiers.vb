@@ -147,6 +147,7 @@ Namespace Lordaren.InterServices.Objets
 
     ''' <summary>One tiers record. A holder has one record per period of activity.</summary>
     Public Class Tiers
+        Implements GallaTor.UI.Core.ITiersInformation
 
         Public Sub New(numeroTiers As IdentifiantTiers, denomination As String)
             Me.NumeroTiers = numeroTiers
@@ -167,6 +168,27 @@ Namespace Lordaren.InterServices.Objets
         Public Property InfoCheptel As ICheptelInfo
         Public Property DateDebutActivite As DateOnly
         Public Property DateFinActivite As DateOnly
+
+        ''' <summary>Ticked in a mailing's list of recipients.</summary>
+        Public Property Selected As Boolean Implements GallaTor.UI.Core.ITiersInformation.Selected
+
+        Public ReadOnly Property IdentifiantTiers As String Implements GallaTor.UI.Core.ITiersInformation.IdentifiantTiers
+            Get
+                Return NumeroTiers.ToString()
+            End Get
+        End Property
+
+        Public ReadOnly Property DenominationTiers As String Implements GallaTor.UI.Core.ITiersInformation.DenominationTiers
+            Get
+                Return Denomination
+            End Get
+        End Property
+
+        Public ReadOnly Property CommuneTiers As String Implements GallaTor.UI.Core.ITiersInformation.CommuneTiers
+            Get
+                Return Commune
+            End Get
+        End Property
 
         Public ReadOnly Property TiersGlobalId As String
             Get
