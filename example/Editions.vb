@@ -14,6 +14,9 @@ Namespace Example
             services.AddSingleton(New EditionSettings())
             services.AddKeyedTransient(Of IEditionPonctuelleUIWorker, EditionPonctuelleUIWorker)(LordarenDomainEnum.Edition)
             services.AddKeyedTransient(Of IEditionMasseUIWorker, EditionMasseUIWorker)(LordarenDomainEnum.Edition)
+            services.AddKeyedTransient(Of IEditionRelancesUIWorker, EditionRelancesUIWorker)(LordarenDomainEnum.Edition)
+            services.AddKeyedTransient(Of IEnregistreReponsesUIWorker, EnregistreReponsesUIWorker)(LordarenDomainEnum.Edition)
+            services.AddKeyedTransient(Of IHistoriqueEditionsUIWorker, HistoriqueEditionsUIWorker)(LordarenDomainEnum.Edition)
         End Sub
 
         Public Shared Function OpenEditionPonctuelle(services As IServiceProvider) As Form
@@ -22,6 +25,18 @@ Namespace Example
 
         Public Shared Function OpenEditionMasse(services As IServiceProvider) As Form
             Return New EditionMasse(services) With {.AnneeDepart = 2020}
+        End Function
+
+        Public Shared Function OpenEditionRelances(services As IServiceProvider) As Form
+            Return New EditionRelances(services) With {.Domaine = LordarenDomainEnum.Edition}
+        End Function
+
+        Public Shared Function OpenEnregistreReponses(services As IServiceProvider) As Form
+            Return New EnregistreReponses(services) With {.Domaine = LordarenDomainEnum.Edition}
+        End Function
+
+        Public Shared Function OpenHistoriqueEditions(services As IServiceProvider) As Form
+            Return New HistoriqueEditions(services) With {.Domaine = LordarenDomainEnum.Edition}
         End Function
 
     End Class

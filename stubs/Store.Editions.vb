@@ -19,6 +19,14 @@ Namespace InMemoryDatabase
                 .Categories = f(9).Split({","c}, StringSplitOptions.RemoveEmptyEntries).ToList()})
         End Sub
 
+        ' Edition;id;modele (id);annee;tiers;date (yyyy-MM-dd HH:mm);rang;suivi des réponses (1/0);code réponse
+        Private Shared Sub ReadEdition(f As String())
+            Editions.Add(New EditionHistorique With {
+                .IdHistorique = CInt(f(1)), .IdEdition = CInt(f(2)), .Annee = CInt(f(3)), .IdentifiantTiers = f(4),
+                .DateHeureEdition = Date.ParseExact(f(5), "yyyy-MM-dd HH:mm", Globalization.CultureInfo.InvariantCulture),
+                .Rang = CInt(f(6)), .SuiviReponse = f(7) = "1", .CodeReponse = f(8)})
+        End Sub
+
         ' Zone;organisme;departement ou region
         Private Shared Sub ReadZone(f As String())
             ZonesOrganismes.Add(New KeyValuePair(Of String, Departement)(f(1), CType(CInt(f(2)), Departement)))

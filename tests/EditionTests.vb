@@ -30,6 +30,24 @@ Friend Module EditionFixture
         Return services
     End Function
 
+    ''' <summary>Letters sent, some answered, some old enough to remind.</summary>
+    Friend Sub Envois()
+        Envoi(2, "FR67000001", 60, 1, True, "OK")
+        Envoi(2, "FR67000003", 90, 1, True, "")
+        Envoi(2, "FR67000003", 45, 2, True, "")
+        Envoi(2, "FR67000005", 40, 1, True, "")
+        Envoi(2, "FR67000006", 10, 1, True, "")
+        Envoi(2, "FR68000002", 100, 1, True, "")
+        Envoi(5, "FR67000003", 120, 1, True, "RE")
+        Envoi(3, "FR67000003", 150, 1, True, "OK")
+        Envoi(1, "FR67000003", 200, 1, False, "")
+    End Sub
+
+    Private Sub Envoi(modele As Integer, tiers As String, joursAvant As Integer, rang As Integer, suivi As Boolean, code As String)
+        Store.Editions.Add(New EditionHistorique With {.IdHistorique = Store.Editions.Count + 1, .IdEdition = modele, .Annee = An,
+            .IdentifiantTiers = tiers, .DateHeureEdition = Date.Now.AddDays(-joursAvant), .Rang = rang, .SuiviReponse = suivi, .CodeReponse = code})
+    End Sub
+
     Friend Function Modele(id As Integer, code As Integer, annee As Integer, org As String, titre As String, suivi As Boolean, choix As Boolean, reedition As Boolean, categories As String) As ModeleEdition
         Return New ModeleEdition With {.IdEdition = id, .CodeModele = code, .Annee = annee, .IdOrganisme = org, .Titre = titre,
             .AvecSuiviReponse = suivi, .AutoriseChoixSuivi = choix, .HasReedition = reedition,
@@ -73,6 +91,19 @@ Friend Module EditionFixture
         If Not Directory.Exists(dossier) Then Return {}
         Return Directory.GetFiles(dossier).OrderBy(Function(f) f).Select(Function(f) File.ReadAllText(f)).ToArray()
     End Function
+
+    ''' <summary>Answers the next Yes/No box with its first button, Yes.</summary>
+    Friend Sub RepondOui()
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                If modal Is Nothing Then Exit Sub
+                timer.Stop()
+                modal.Controls.OfType(Of Button)().First().PerformClick()
+            End Sub
+        timer.Start()
+    End Sub
 
     Friend Sub Clique(root As Control, nom As String)
         Find(Of Button)(root, nom).PerformClick()
@@ -262,6 +293,157 @@ Public Class EditionMasseTests
         Assert.Equal(2, ecrites.Length)
         Assert.Contains("FR67000003 EARL Weber", String.Join("", ecrites))
         Assert.Equal({"FR67000003", "FR67000005"}, Store.Editions.Select(Function(h) h.IdentifiantTiers).OrderBy(Function(i) i))
+    End Sub
+
+End Class
+Public Class EditionRelancesTests
+    Inherits EditionTestsBase
+
+    <Fact>
+    Public Sub RechercherListsTheUnansweredLettersOldEnoughAtMostTheMaximum()
+        Dim frm = Ouvre(Of Form)(Example.Screens.OpenEditionRelances(SignInEditions(_Dossier)))
+        Envois()
+        Find(Of TextBox)(frm, "Txt_MaxElev").Text = "2"
+        Clique(frm, "Btn_Rechercher")
+        Dim grid = Find(Of DataGridView)(frm, "Grid_Eleveur")
+        Assert.Equal({"FR68000002", "FR67000003"}, Colonne(grid, 1))
+        Find(Of TextBox)(frm, "Txt_MaxElev").Text = ""
+        Find(Of TextBox)(frm, "Txt_NbJours").Text = "42"
+        Clique(frm, "Btn_Rechercher")
+        Assert.Equal({"FR68000002", "FR67000003"}, Colonne(grid, 1))
+        Find(Of TextBox)(frm, "Txt_NbJours").Text = "5"
+        Clique(frm, "Btn_Rechercher")
+        Assert.Equal({"FR68000002", "FR67000003", "FR67000005", "FR67000006"}, Colonne(grid, 1))
+        Assert.Equal("Nb éditions : 4  -  Nb éditions sélect. : 4", Statut(frm).Replace(ChrW(&HFFFD), "é"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintRecordsTheRemindersAtTheNextRank()
+        Dim frm = Ouvre(Of Form)(Example.Screens.OpenEditionRelances(SignInEditions(_Dossier)))
+        Envois()
+        Clique(frm, "Btn_Rechercher")
+        CliqueCase(Find(Of DataGridView)(frm, "Grid_Eleveur"), 2)
+        Clique(frm, "Btn_Print")
+        Dim relances = Store.Editions.Skip(9).Select(Function(h) h.IdentifiantTiers & " " & h.Rang)
+        Assert.Equal({"FR68000002 2", "FR67000003 3"}, relances)
+        Dim ecrites = Lettres(_Dossier)
+        Assert.Equal(2, ecrites.Length)
+        Assert.Contains("Relance n° 2", String.Join("", ecrites))
+    End Sub
+
+End Class
+
+Public Class EnregistreReponsesTests
+    Inherits EditionTestsBase
+
+    Private Function Ecran() As Form
+        Dim frm = Ouvre(Of Form)(Example.Screens.OpenEnregistreReponses(SignInEditions(_Dossier)))
+        Envois()
+        Clique(frm, "Btn_Rechercher")
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub RechercherListsTheUnansweredLettersOfTheDepartement()
+        Dim frm = Ecran()
+        Dim grid = Find(Of DataGridView)(frm, "Grid_Eleveur")
+        Assert.Equal({"FR67000003", "FR67000005", "FR67000006"}, Colonne(grid, 1))
+        Assert.Equal({"Relance n° 1", "", ""}, Colonne(grid, 5))
+        Assert.Equal({"False", "False", "False"}, Colonne(grid, 0))
+    End Sub
+
+    <Fact>
+    Public Sub ValidationRecordsOkAndTheLetterLeavesTheNextSearch()
+        Dim frm = Ecran()
+        CliqueCase(Find(Of DataGridView)(frm, "Grid_Eleveur"), 0)
+        Clique(frm, "Btn_Validation")
+        Assert.Equal("OK", Store.Editions(2).CodeReponse)
+        Assert.Equal("", Store.Editions(1).CodeReponse)
+        Clique(frm, "Btn_Rechercher")
+        Assert.Equal({"FR67000005", "FR67000006"}, Colonne(Find(Of DataGridView)(frm, "Grid_Eleveur"), 1))
+    End Sub
+
+    <Fact>
+    Public Sub ReeditionReprintsTheTickedLettersAsTheyWere()
+        Dim frm = Ecran()
+        CliqueCase(Find(Of DataGridView)(frm, "Grid_Eleveur"), 0)
+        Clique(frm, "Btn_Reedition")
+        Dim lettre = Assert.Single(Lettres(_Dossier))
+        Assert.Contains("FR67000003 EARL Weber", lettre)
+        Assert.Contains("Relance n° 1", lettre)
+        Assert.Equal(9, Store.Editions.Count)
+    End Sub
+
+End Class
+
+Public Class HistoriqueEditionsTests
+    Inherits EditionTestsBase
+
+    Private Function Ecran(numero As String) As Form
+        Dim frm = Ouvre(Of Form)(Example.Screens.OpenHistoriqueEditions(SignInEditions(_Dossier)))
+        Envois()
+        Cherche(frm, numero)
+        Return frm
+    End Function
+
+    Private Shared Sub Cherche(frm As Form, numero As String)
+        Find(Of TextBox)(frm, "txtNumTiers").Text = numero
+        Clique(frm, "btnRechercher")
+    End Sub
+
+    <Fact>
+    Public Sub AFoundTiersListsItsLettersWithTheReplyColours()
+        Dim frm = Ecran("67000003")
+        Dim grid = Find(Of DataGridView)(frm, "dGrid_Editions")
+        Dim couleurs As New List(Of Color)
+        AddHandler grid.CellFormatting, Sub(s, e) If e.ColumnIndex = 0 Then couleurs.Add(e.CellStyle.ForeColor)
+        Dim suivis = Colonne(grid, 0)
+        Assert.Equal({"En attente", "En attente", "Réponse RE", "Réponse OK", "Sans suivi"}, suivis)
+        Assert.Equal({Color.Red, Color.Red, Color.PaleVioletRed, Color.Green}, couleurs.Take(4))
+        Assert.Equal({"Relance n° 1", "", "", "", ""}, Colonne(grid, 6))
+        Assert.Equal("Nb d'édition(s) : 5", Statut(frm))
+    End Sub
+
+    <Fact>
+    Public Sub SupprimerAfterYesRemovesTheLastRankedLetter()
+        Dim frm = Ecran("67000003")
+        Dim grid = Find(Of DataGridView)(frm, "dGrid_Editions")
+        Dim supprimer = Find(Of Button)(frm, "Btn_Supprimer")
+        grid.CurrentCell = grid.Rows(1).Cells(0)
+        Assert.False(supprimer.Enabled)
+        grid.CurrentCell = grid.Rows(2).Cells(0)
+        Assert.False(supprimer.Enabled)
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        RepondOui()
+        Clique(frm, "Btn_Supprimer")
+        Assert.DoesNotContain(Store.Editions, Function(h) h.IdentifiantTiers = "FR67000003" AndAlso h.Rang = 2)
+        Assert.Equal(4, grid.Rows.Count)
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        Assert.True(supprimer.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ReeditionReprintsALetterWhoseTemplateAllowsIt()
+        Dim frm = Ecran("67000003")
+        Dim grid = Find(Of DataGridView)(frm, "dGrid_Editions")
+        grid.CurrentCell = grid.Rows(3).Cells(0)
+        Assert.False(Find(Of Button)(frm, "Btn_Reedition").Enabled)
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        Clique(frm, "Btn_Reedition")
+        Dim lettre = Assert.Single(Lettres(_Dossier))
+        Assert.Contains("Questionnaire", lettre)
+        Assert.Contains("Relance n° 1", lettre)
+        Assert.Equal(9, Store.Editions.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownTiersEmptiesTheList()
+        Dim frm = Ecran("67000003")
+        Dim message = CloseNextModal()
+        Cherche(frm, "67999999")
+        Assert.Contains("Tiers inconnu", message())
+        Assert.Equal(0, Find(Of DataGridView)(frm, "dGrid_Editions").Rows.Count)
+        Assert.Equal("Nb d'édition(s) : 0", Statut(frm))
     End Sub
 
 End Class

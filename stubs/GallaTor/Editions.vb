@@ -81,6 +81,15 @@ Namespace GallaTor.UI.Core
         ReadOnly Property CommuneTiers As String
     End Interface
 
+    Public Enum MessageQuestionType
+        Yes_No
+    End Enum
+
+    Public Enum UserMessageResponse
+        Yes
+        No
+    End Enum
+
 End Namespace
 
 Namespace GallaTor.Objets.Editions
@@ -91,6 +100,47 @@ Namespace GallaTor.Objets.Editions
         Public Property CodeModele As Integer
         Public Property Titre As String
         Public Property HasReedition As Boolean
+    End Class
+
+    ''' <summary>A letter of the mailing history, as the screens list it; the applications fill it from their data.</summary>
+    Public MustInherit Class BaseEditHistoView
+        Implements GallaTor.UI.Core.ITiersInformation
+
+        Public Property Selected As Boolean Implements GallaTor.UI.Core.ITiersInformation.Selected
+        Public Property IdentifiantTiers As String Implements GallaTor.UI.Core.ITiersInformation.IdentifiantTiers
+        Public Property DenominationTiers As String Implements GallaTor.UI.Core.ITiersInformation.DenominationTiers
+        Public Property CommuneTiers As String Implements GallaTor.UI.Core.ITiersInformation.CommuneTiers
+        Public Property Modele As BaseModeleEdition
+        Public Property DateHeureEdition As Date
+        Public Property CodeOrganisme As String
+        Public Property AnneeNotation4Chiffes As String
+        Public Property LibelleTypeEdition As String
+        Public Property LibelleRelance As String
+        Public Property LibelleSuivi As String
+        Public Property CodeReponse As String
+        ''' <summary>Whether the letter's template is known.</summary>
+        Public Property IsDefinedEdit As Boolean
+        ''' <summary>Whether the letter's template follows replies.</summary>
+        Public Property IsDefinedSuivi As Boolean
+        ''' <summary>Whether replies to this letter are followed.</summary>
+        Public Property SuiviReponse As Boolean
+        Public Property EstDernierRang As Boolean
+        Public Property IsAllowedSuppression As Boolean
+        Public Property IsAllowedModification As Boolean
+
+        Public ReadOnly Property ModeleTitre As String
+            Get
+                Return Modele?.Titre
+            End Get
+        End Property
+
+        ''' <summary>Marked for removal; the application removes it from its history when it saves the view.</summary>
+        Public ReadOnly Property IsDeleted As Boolean
+
+        Public Sub Delete()
+            _IsDeleted = True
+        End Sub
+
     End Class
 
 End Namespace

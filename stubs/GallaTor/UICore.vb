@@ -76,6 +76,11 @@ Namespace GallaTor.UI.Core
             MessageBox.Show(String.Format(message, args), title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Sub
 
+        Public Shared Function MessageQuestion(type As MessageQuestionType, title As String, message As String, ParamArray args() As Object) As UserMessageResponse
+            Dim reponse = MessageBox.Show(String.Format(message, args), title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Return If(reponse = DialogResult.Yes, UserMessageResponse.Yes, UserMessageResponse.No)
+        End Function
+
     End Class
 
 End Namespace

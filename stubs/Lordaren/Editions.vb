@@ -8,6 +8,7 @@ Imports GallaTor.Objets.Editions
 Imports GallaTor.Objets.References
 Imports GallaTor.UI.Core
 Imports InMemoryDatabase
+Imports Lordaren.Apps.GestIpg
 Imports Lordaren.BusinessLogic.Editions
 Imports Lordaren.InterServices.Objets
 
@@ -103,6 +104,18 @@ Namespace Lordaren.BusinessLogic.Editions
             End Get
         End Property
 
+        Public ReadOnly Property NombreTotalRelance As Integer
+            Get
+                Return Items.OfType(Of VueEdition)().Count()
+            End Get
+        End Property
+
+        Public ReadOnly Property NombreTotalRelanceSelectionne As Integer
+            Get
+                Return Selection.OfType(Of VueEdition)().Count()
+            End Get
+        End Property
+
         Private ReadOnly Property Selection As IEnumerable(Of ITiersInformation)
             Get
                 Return Items.Where(Function(i) i.Selected).ToList()
@@ -124,9 +137,17 @@ Namespace Lordaren.BusinessLogic.Editions
             Items.ResetBindings()
         End Sub
 
-        ''' <summary>Prints the letter of each ticked recipient and records it in the history.</summary>
+        ''' <summary>
+        ''' Prints the letter of each ticked recipient and records it in the history; a row that is
+        ''' a letter of the history already is printed again as it is.
+        ''' </summary>
         Public Sub Print()
-            Imprime(Function(ligne) NouvelleLettre(ligne, 1))
+            Imprime(Function(ligne) If(TryCast(ligne, VueEdition)?.Historique, NouvelleLettre(ligne)))
+        End Sub
+
+        ''' <summary>Prints and records a reminder, of the next rank, to each ticked letter of the history.</summary>
+        Public Sub PrintRelance()
+            Imprime(AddressOf Relance)
         End Sub
 
         Private Sub Imprime(lettreDe As Func(Of ITiersInformation, EditionHistorique))
@@ -147,10 +168,20 @@ Namespace Lordaren.BusinessLogic.Editions
             End Try
         End Sub
 
-        Private Function NouvelleLettre(ligne As ITiersInformation, rang As Integer) As EditionHistorique
+        Private Function NouvelleLettre(ligne As ITiersInformation) As EditionHistorique
             Return New EditionHistorique With {
                 .IdEdition = Modele.IdEdition, .Annee = Annee, .IdentifiantTiers = ligne.IdentifiantTiers,
-                .DateHeureEdition = Date.Now, .Rang = rang, .SuiviReponse = AvecSuiviReponse}
+                .DateHeureEdition = Date.Now, .Rang = 1, .SuiviReponse = AvecSuiviReponse}
+        End Function
+
+        Private Function Relance(ligne As ITiersInformation) As EditionHistorique
+            Dim vue = TryCast(ligne, VueEdition)
+            If vue Is Nothing Then Return Nothing
+            Dim envoi = vue.Historique
+            Dim rang = Store.Editions.Where(Function(h) h.IdEdition = envoi.IdEdition AndAlso h.IdentifiantTiers = envoi.IdentifiantTiers).Max(Function(h) h.Rang)
+            Return New EditionHistorique With {
+                .IdEdition = envoi.IdEdition, .Annee = envoi.Annee, .IdentifiantTiers = envoi.IdentifiantTiers,
+                .DateHeureEdition = Date.Now, .Rang = rang + 1, .SuiviReponse = True}
         End Function
 
         ''' <summary>The printer's stand-in: the letter as a text file in the settings' folder.</summary>
@@ -167,6 +198,39 @@ Namespace Lordaren.BusinessLogic.Editions
                 If(lettre.Rang > 1, "Relance n° " & (lettre.Rang - 1), "Premier envoi"),
                 "Date : " & lettre.DateHeureEdition.ToString("dd/MM/yyyy")})
         End Sub
+
+    End Class
+
+    ''' <summary>A letter of the history as the screens list it, read from the store.</summary>
+    Public Class VueEdition
+        Inherits BaseEditHistoView
+
+        ''' <param name="permis">The organisations the user may act for; Nothing for all.</param>
+        Public Sub New(historique As EditionHistorique, Optional permis As IEnumerable(Of String) = Nothing)
+            Me.Historique = historique
+            Dim modele = Store.Modeles.FirstOrDefault(Function(m) m.IdEdition = historique.IdEdition)
+            Dim tiers = TrouveTiers(historique.IdentifiantTiers)
+            Dim autorise = modele IsNot Nothing AndAlso (permis Is Nothing OrElse permis.Contains(modele.IdOrganisme))
+            IdentifiantTiers = historique.IdentifiantTiers
+            DenominationTiers = tiers?.Denomination
+            CommuneTiers = tiers?.Commune
+            Me.Modele = modele
+            CodeOrganisme = modele?.IdOrganisme
+            AnneeNotation4Chiffes = historique.Annee.ToString("0000")
+            DateHeureEdition = historique.DateHeureEdition
+            LibelleTypeEdition = If(historique.Rang > 1, "Relance", "Courrier")
+            LibelleRelance = If(historique.Rang > 1, "Relance n° " & (historique.Rang - 1), String.Empty)
+            SuiviReponse = historique.SuiviReponse
+            CodeReponse = historique.CodeReponse
+            LibelleSuivi = If(Not SuiviReponse, "Sans suivi", If(CodeReponse.Length = 0, "En attente", "Réponse " & CodeReponse))
+            IsDefinedEdit = modele IsNot Nothing
+            IsDefinedSuivi = IsDefinedEdit AndAlso modele.AvecSuiviReponse
+            EstDernierRang = Not Store.Editions.Any(Function(h) h.IdEdition = historique.IdEdition AndAlso h.IdentifiantTiers = historique.IdentifiantTiers AndAlso h.Rang > historique.Rang)
+            IsAllowedModification = autorise
+            IsAllowedSuppression = autorise AndAlso CodeReponse.Length = 0
+        End Sub
+
+        Public ReadOnly Property Historique As EditionHistorique
 
     End Class
 
@@ -228,6 +292,37 @@ Namespace Lordaren.Core.UI
         Sub Supprimer(tiers As Tiers)
     End Interface
 
+    Public Interface IEditionRelancesUIWorker
+        Inherits IEditionUIWorker
+        ''' <summary>
+        ''' Replaces the rows by the last letters of the template whose tracked letters have had no
+        ''' reply, sent at least nombreJours days ago, the oldest first, at most nombreMax (0: no maximum).
+        ''' </summary>
+        Sub RechercheRelance(nombreMax As Integer, nombreJours As Integer)
+    End Interface
+
+    Public Interface IEnregistreReponsesUIWorker
+        Inherits IEditionUIWorker
+        ''' <summary>Replaces the rows by the letters of the template still awaiting a reply, of tiers of the departement.</summary>
+        Sub RechercheNonReponse(departement As Departement)
+        ''' <summary>Records the reply on the ticked letters.</summary>
+        Sub EnregistreReponse(codeReponse As String)
+    End Interface
+
+    Public Interface IHistoriqueEditionsUIWorker
+        ReadOnly Property TypeTiersDefaut As TypeTiersEnum
+        ReadOnly Property AllowedTiers As TiersFilterMode
+        ReadOnly Property NumTiersEnabled As Boolean
+        ReadOnly Property Publipostage As Publipostage
+        ''' <summary>The letters sent to the tiers, the latest first; none for no tiers.</summary>
+        Function RechercheEditions(tiers As Tiers) As IList
+        Sub LoadPublipostage(vue As BaseEditHistoView)
+        Sub Reedition(vue As BaseEditHistoView)
+        Sub ResetPublipostage()
+        ''' <summary>Removes a letter marked deleted from the history; whether it did.</summary>
+        Function UpdateEdition(vue As BaseEditHistoView) As Boolean
+    End Interface
+
     Public Interface IEditionMasseUIWorker
         Inherits IEditionUIWorker
         ReadOnly Property ShowSuiviReponse As Boolean
@@ -270,8 +365,11 @@ Namespace Lordaren.Core.UI
             Return True
         End Function
 
+        ''' <summary>The type whose properties are the columns of the rows.</summary>
+        Protected Overridable ReadOnly Property TypeLignes As Type = GetType(ITiersInformation)
+
         Public Overridable Sub LoadPublipostage(modele As BaseModeleEdition, annee As Annee) Implements IEditionUIWorker.LoadPublipostage
-            _Items = New LignesPublipostage(GetType(ITiersInformation))
+            _Items = New LignesPublipostage(TypeLignes)
             _Publipostage = New Publipostage(DirectCast(modele, ModeleEdition), annee.Valeur, _Items, Settings)
         End Sub
 
@@ -280,14 +378,22 @@ Namespace Lordaren.Core.UI
             _Items = New LignesPublipostage(GetType(ITiersInformation))
         End Sub
 
-        ''' <summary>Makes rows the mailing's rows, in place of the current ones.</summary>
-        Protected Sub Remplace(lignes As IEnumerable(Of ITiersInformation))
+        ''' <summary>Makes rows the mailing's rows, ticked or not, in place of the current ones.</summary>
+        Protected Sub Remplace(lignes As IEnumerable(Of ITiersInformation), Optional cocher As Boolean = True)
             _Items.Clear()
             For Each ligne In lignes
-                ligne.Selected = True
+                ligne.Selected = cocher
                 _Items.Add(ligne)
             Next
         End Sub
+
+        ''' <summary>The last letter to each recipient of the template whose tracked letters have had no reply.</summary>
+        Protected Function SansReponse() As IEnumerable(Of EditionHistorique)
+            Return Store.Editions.Where(Function(h) h.IdEdition = Publipostage.Modele.IdEdition AndAlso h.SuiviReponse).
+                GroupBy(Function(h) h.IdentifiantTiers).
+                Where(Function(g) g.All(Function(h) h.CodeReponse.Length = 0)).
+                Select(Function(g) g.OrderBy(Function(h) h.Rang).Last())
+        End Function
 
         Public Sub SelectAll() Implements IEditionUIWorker.SelectAll
             Publipostage?.SelectAll()
@@ -354,6 +460,111 @@ Namespace Lordaren.Core.UI
                 OrderBy(Function(t) t.NumeroTiers.ToString())
             Remplace(If(nombreMax > 0, trouves.Take(nombreMax), trouves))
         End Sub
+
+    End Class
+
+    ''' <summary>The reminders of a tracked template.</summary>
+    Public Class EditionRelancesUIWorker
+        Inherits EditionUIWorker
+        Implements IEditionRelancesUIWorker
+
+        Public Sub New(settings As EditionSettings)
+            MyBase.New(settings)
+        End Sub
+
+        Protected Overrides Function Propose(modele As ModeleEdition) As Boolean
+            Return modele.AvecSuiviReponse
+        End Function
+
+        Public Sub RechercheRelance(nombreMax As Integer, nombreJours As Integer) Implements IEditionRelancesUIWorker.RechercheRelance
+            If Publipostage Is Nothing Then Exit Sub
+            Dim limite = Date.Now.AddDays(-nombreJours)
+            Dim dues = SansReponse().Where(Function(h) h.DateHeureEdition <= limite).OrderBy(Function(h) h.DateHeureEdition)
+            Remplace(If(nombreMax > 0, dues.Take(nombreMax), dues).Select(Function(h) New VueEdition(h)))
+        End Sub
+
+    End Class
+
+    ''' <summary>The replies to a tracked template.</summary>
+    Public Class EnregistreReponsesUIWorker
+        Inherits EditionUIWorker
+        Implements IEnregistreReponsesUIWorker
+
+        Public Sub New(settings As EditionSettings)
+            MyBase.New(settings)
+        End Sub
+
+        Protected Overrides Function Propose(modele As ModeleEdition) As Boolean
+            Return modele.AvecSuiviReponse
+        End Function
+
+        Protected Overrides ReadOnly Property TypeLignes As Type = GetType(BaseEditHistoView)
+
+        Public Sub RechercheNonReponse(departement As Departement) Implements IEnregistreReponsesUIWorker.RechercheNonReponse
+            If Publipostage Is Nothing Then Exit Sub
+            Dim attendues = SansReponse().Where(Function(h)
+                                                    Dim t = TrouveTiers(h.IdentifiantTiers)
+                                                    Return t IsNot Nothing AndAlso DansZone(t.Departement, departement)
+                                                End Function)
+            Remplace(attendues.OrderBy(Function(h) h.IdentifiantTiers).Select(Function(h) New VueEdition(h)), False)
+        End Sub
+
+        Public Sub EnregistreReponse(codeReponse As String) Implements IEnregistreReponsesUIWorker.EnregistreReponse
+            For Each vue In Items.OfType(Of VueEdition)().Where(Function(v) v.Selected)
+                vue.Historique.CodeReponse = codeReponse
+                vue.CodeReponse = codeReponse
+            Next
+        End Sub
+
+    End Class
+
+    ''' <summary>The letters sent to one tiers: reprint and removal.</summary>
+    Public Class HistoriqueEditionsUIWorker
+        Implements IHistoriqueEditionsUIWorker
+
+        Private ReadOnly _Settings As EditionSettings
+        Private ReadOnly _Runtime As GestIpgRuntimeSettings
+
+        Public Sub New(settings As EditionSettings, runtime As GestIpgRuntimeSettings)
+            _Settings = settings
+            _Runtime = runtime
+        End Sub
+
+        Public Property TypeTiersDefaut As TypeTiersEnum = TypeTiersEnum.Cheptel Implements IHistoriqueEditionsUIWorker.TypeTiersDefaut
+        Public Property AllowedTiers As TiersFilterMode = TiersFilterMode.Individus Implements IHistoriqueEditionsUIWorker.AllowedTiers
+        Public Property NumTiersEnabled As Boolean = True Implements IHistoriqueEditionsUIWorker.NumTiersEnabled
+        Public ReadOnly Property Publipostage As Publipostage Implements IHistoriqueEditionsUIWorker.Publipostage
+
+        ''' <summary>The letters of the tiers; the signed-in user may reprint or remove those of his organisations.</summary>
+        Public Function RechercheEditions(tiers As Tiers) As IList Implements IHistoriqueEditionsUIWorker.RechercheEditions
+            Dim vues As New LignesPublipostage(GetType(BaseEditHistoView))
+            If tiers Is Nothing Then Return vues
+            Dim permis = If(_Runtime.User?.AllowedOrganismes, New List(Of String))
+            For Each envoi In Store.Editions.Where(Function(h) h.IdentifiantTiers = tiers.IdentifiantTiers).OrderByDescending(Function(h) h.DateHeureEdition)
+                vues.Add(New VueEdition(envoi, permis))
+            Next
+            Return vues
+        End Function
+
+        Public Sub LoadPublipostage(vue As BaseEditHistoView) Implements IHistoriqueEditionsUIWorker.LoadPublipostage
+            Dim envoi = DirectCast(vue, VueEdition).Historique
+            _Publipostage = New Publipostage(DirectCast(vue.Modele, ModeleEdition), envoi.Annee, New LignesPublipostage(GetType(BaseEditHistoView)), _Settings)
+        End Sub
+
+        Public Sub Reedition(vue As BaseEditHistoView) Implements IHistoriqueEditionsUIWorker.Reedition
+            Publipostage.Items.Clear()
+            vue.Selected = True
+            Publipostage.Items.Add(vue)
+            Publipostage.Print()
+        End Sub
+
+        Public Sub ResetPublipostage() Implements IHistoriqueEditionsUIWorker.ResetPublipostage
+            _Publipostage = Nothing
+        End Sub
+
+        Public Function UpdateEdition(vue As BaseEditHistoView) As Boolean Implements IHistoriqueEditionsUIWorker.UpdateEdition
+            Return vue.IsDeleted AndAlso Store.Editions.Remove(DirectCast(vue, VueEdition).Historique)
+        End Function
 
     End Class
 

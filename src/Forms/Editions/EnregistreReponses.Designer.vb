@@ -212,7 +212,7 @@ Partial Public NotInheritable Class EnregistreReponses
 		' 
 		CtlOrganisme_Organisme.BackStyleType = GallaTor.Winforms.KryptonToolkit.Controls.BackStyleType.Opaque
 		CtlOrganisme_Organisme.Font = New Font("Arial", 8.25F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
-		CtlOrganisme_Organisme.LoadMode = Controls.CtlOrganismeLoadMode.UtiliserContexteSecurite
+		CtlOrganisme_Organisme.LoadMode = Lordaren.Winforms.KryptonToolkit.Controls.CtlOrganismeLoadMode.UtiliserContexteSecurite
 		CtlOrganisme_Organisme.Location = New Point(3, 16)
 		CtlOrganisme_Organisme.MinimumSize = New Size(103, 20)
 		CtlOrganisme_Organisme.Name = "CtlOrganisme_Organisme"

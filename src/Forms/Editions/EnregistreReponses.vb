@@ -98,6 +98,15 @@ Partial Public NotInheritable Class EnregistreReponses
 		CompteElements()
 	End Sub
 
+	Private Sub Btn_Reedition_Click(ByVal sender As Object, ByVal e As EventArgs)
+		' Réédite les courriers sélectionnés ; rien sans courrier chargé.
+		If UIWorker.Publipostage Is Nothing Then Exit Sub
+		ConnectBaseFormEvents(UIWorker.Publipostage)
+		UIWorker.Publipostage.Print()
+		DisconnectBaseFormEvents(UIWorker.Publipostage)
+		CompteElements()
+	End Sub
+
 	Private Sub Btn_Rechercher_Click(sender As Object, e As EventArgs) Handles Btn_Rechercher.Click
 		ConnectBaseFormEvents(UIWorker.Publipostage)
 		UIWorker.RechercheNonReponse(ctlDepartement.Departement)
