@@ -235,27 +235,14 @@ Namespace GallaTor.Winforms.KryptonToolkit.Controls
 
     ''' <summary>A title label beside a box for a number kept between MinimumValue and MaximumValue.</summary>
     Public Class LabeledDecimalTextBox
-        Inherits KryptonUserControl
-
-        Private ReadOnly _Label As New Label With {.Dock = DockStyle.Left, .AutoSize = True, .TextAlign = ContentAlignment.MiddleLeft}
-        Private ReadOnly _Box As New TextBox With {.Name = "txtValeur", .Dock = DockStyle.Fill, .TextAlign = HorizontalAlignment.Right}
+        Inherits LabeledTextBox
 
         Public Sub New()
-            Controls.Add(_Box)
-            Controls.Add(_Label)
-            Height = _Box.Height
+            _Box.Name = "txtValeur"
+            _Box.TextAlign = HorizontalAlignment.Right
             AddHandler _Box.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler _Box.TextChanged, Sub() MajCouleurs()
         End Sub
-
-        Public Property LabelText As String
-            Get
-                Return _Label.Text
-            End Get
-            Set(value As String)
-                _Label.Text = value
-            End Set
-        End Property
 
         Public Property ContentBackColor As Color
         Public Property ErrorContentBackColor As Color
@@ -263,15 +250,6 @@ Namespace GallaTor.Winforms.KryptonToolkit.Controls
         Public Property TextColor As Color
         Public Property MinimumValue As Decimal
         Public Property MaximumValue As Decimal = Decimal.MaxValue
-
-        Public Property MaxLength As Integer
-            Get
-                Return _Box.MaxLength
-            End Get
-            Set(value As Integer)
-                _Box.MaxLength = value
-            End Set
-        End Property
 
         Public Property TextEnabled As Boolean
             Get

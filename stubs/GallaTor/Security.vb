@@ -12,7 +12,7 @@ Namespace GallaTor.Winforms.KryptonToolkit.Controls
         Inherits KryptonUserControl
 
         Private ReadOnly _Label As New Label With {.Dock = DockStyle.Left, .AutoSize = True, .TextAlign = ContentAlignment.MiddleLeft}
-        Private ReadOnly _Box As New TextBox With {.Dock = DockStyle.Fill}
+        Protected ReadOnly _Box As New TextBox With {.Dock = DockStyle.Fill}
 
         Public Sub New()
             Controls.Add(_Box)

@@ -19,21 +19,14 @@ Namespace Krypton.Toolkit
     End Class
 
     Public Class ButtonValues
+        Inherits LabelValues
 
         Private ReadOnly _owner As ButtonBase
 
         Public Sub New(owner As ButtonBase)
+            MyBase.New(owner)
             _owner = owner
         End Sub
-
-        Public Property Text As String
-            Get
-                Return _owner.Text
-            End Get
-            Set(value As String)
-                _owner.Text = value
-            End Set
-        End Property
 
         Public Property Image As Image
             Get
