@@ -168,7 +168,7 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
-    Public Sub MajUserCancelStoresNothing()
+    Public Sub MajUserCancelStoresNothingAndUndoesTheTypedValuesButNotAnEarlierSave()
         Using frm = Shown(New GestionUsers(Services))
             Dim raised, closed As Boolean
             OnNextDialog(Of MajUser)(
@@ -183,6 +183,20 @@ Public Class SecurityTests
             Assert.True(closed)
             Assert.False(raised)
             Assert.Equal({"MARTIN GDS67", "MEYER "}, Store.RegisteredUsers.Select(Function(u) u.Nom & " " & u.AllowedOrganismesText))
+            Assert.Equal({"MARTIN", "MEYER"}, Column(frm, "dGrid_Profils", "Nom"))
+            OnNextDialog(Of MajUser)(
+                Sub(d)
+                    Type(d, "txtPrenom", "Jeanne")
+                    Click(d, "btnEnregistrer")
+                End Sub)
+            Click(frm, "btnModifUser")
+            OnNextDialog(Of MajUser)(
+                Sub(d)
+                    Type(d, "txtPrenom", "Anne")
+                    Click(d, "btnAnnuler")
+                End Sub)
+            Click(frm, "btnModifUser")
+            Assert.Equal("Jeanne", Column(frm, "dGrid_Profils", "Prenom")(0))
         End Using
     End Sub
 
@@ -261,18 +275,20 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
-    Public Sub MajDroitsProfilCancelAfterChangesStoresNothing()
+    Public Sub MajDroitsProfilCancelAfterChangesStoresNothingAndUndoesTheTypedName()
         Dim frm = New MajDroitsProfil(Services)
         Dim raised As Boolean
         AddHandler frm.ProfilUpdated, Sub() raised = True
         frm.InitProfil(Admin)
         Shown(frm)
+        Type(frm, "txtNomProfil", "GESTION")
         Click(frm, "btnRetirerTout")
         Click(frm, "btnAjouterDroit")
         Click(frm, "btnAnnuler")
         Assert.True(frm.IsDisposed)
         Assert.False(raised)
         Assert.Equal({"SECU True"}, Store.AffectationsDroit.Select(Function(a) $"{a.CodeTypeDroit} {a.Acces}"))
+        Assert.Equal("ADMIN", Admin.NomProfil)
     End Sub
 
     <Fact>
@@ -286,6 +302,7 @@ Public Class SecurityTests
                     Row(d, "dGrid_ElementsRattachees", 0)
                     Click(d, "btnRetirerDroit")
                     dispo = Column(d, "dGrid_ElementsDispo", "Nom")
+                    Type(d, "txtDescription", "Saisie courante")
                     Click(d, "btnEnregistrer")
                 End Sub)
             Row(frm, "dGrid_Profils", 1)
@@ -294,6 +311,14 @@ Public Class SecurityTests
             Assert.Equal({"SAISIE"}, StoredProfiles(Meyer))
             Assert.Equal({"ADMIN"}, StoredProfiles(Martin))
             Assert.Equal({"1", "1"}, Column(frm, "dGrid_Profils", "NombreUtilisateurs"))
+            Assert.Equal("Saisie courante", Store.Profils(1).Description)
+            OnNextDialog(Of MajUsersProfil)(
+                Sub(d)
+                    Type(d, "txtNomProfil", "AUTRE")
+                    Click(d, "btnAnnuler")
+                End Sub)
+            Click(frm, "btnModifUsers")
+            Assert.Equal({"ADMIN", "SAISIE"}, Column(frm, "dGrid_Profils", "NomProfil"))
         End Using
     End Sub
 

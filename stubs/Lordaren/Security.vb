@@ -25,10 +25,30 @@ End Namespace
 
 Namespace Lordaren.Progs.Objets.Security
 
-    ''' <summary>A stored object; its copies share its ObjectId.</summary>
+    ''' <summary>A stored object; its copies share its ObjectId. An edit keeps a copy of its fields until it ends or is cancelled.</summary>
     Public MustInherit Class SecurityObject
+        Implements IEditableObject
+
+        Private _BeforeEdit As SecurityObject
 
         Public ReadOnly Property ObjectId As Guid = Guid.NewGuid()
+
+        Public Sub BeginEdit() Implements IEditableObject.BeginEdit
+            If _BeforeEdit Is Nothing Then _BeforeEdit = Copy()
+        End Sub
+
+        ''' <summary>Puts back the fields the object had when the edit began.</summary>
+        Public Sub CancelEdit() Implements IEditableObject.CancelEdit
+            If _BeforeEdit Is Nothing Then Exit Sub
+            For Each field In Me.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                field.SetValue(Me, field.GetValue(_BeforeEdit))
+            Next
+            _BeforeEdit = Nothing
+        End Sub
+
+        Public Sub EndEdit() Implements IEditableObject.EndEdit
+            _BeforeEdit = Nothing
+        End Sub
 
         Friend Overridable Function Copy() As SecurityObject
             Return DirectCast(MemberwiseClone(), SecurityObject)

@@ -118,6 +118,7 @@ Public NotInheritable Class MajDroitsProfil
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
 
+        Me.dBindProfil.CancelEdit()
         Me.Close()
 
     End Sub
@@ -126,6 +127,7 @@ Public NotInheritable Class MajDroitsProfil
 
         ' Un nouveau profil n'a pas encore d'IdProfil : il est ajouté à la liste, sinon mis à jour.
         Dim action As ActionRealiseSurObjet = If(Me._Profil.IdProfil = 0, ActionRealiseSurObjet.Ajout, ActionRealiseSurObjet.Update)
+        Me.dBindProfil.EndEdit()
         Me._Profil.Save()
         AffectationDroit.Save(Me._Profil, Me._ElementsSelect)
         Me.OnProfilUpdated(New ProfilUpdatedEventArgs(Me._Profil, action))

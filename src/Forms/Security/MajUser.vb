@@ -83,12 +83,14 @@ Partial Public NotInheritable Class MajUser
 #Region "Events UI"
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
+        dBindUser.CancelEdit()
         Me.Close()
     End Sub
 
     Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
         ' Un nouvel utilisateur n'a pas encore d'IdUser : il est ajouté à la liste, sinon mis à jour.
         Dim action = If(_User.IdUser = 0, GallaTor.Objets.Core.ActionRealiseSurObjet.Add, GallaTor.Objets.Core.ActionRealiseSurObjet.Update)
+        dBindUser.EndEdit()
         _User.Save()
         OnUserUpdated(New RegisteredUserUpdatedEventArgs(_User, action))
         Me.Close()

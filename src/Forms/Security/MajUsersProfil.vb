@@ -94,11 +94,14 @@ Public NotInheritable Class MajUsersProfil
     End Sub
 
     Private Sub btnAnnuler_Click(sender As Object, e As EventArgs) Handles btnAnnuler.Click
+        Me.dBindProfil.CancelEdit()
         Me.Close()
 
     End Sub
 
     Private Sub btnEnregistrer_Click(sender As Object, e As EventArgs) Handles btnEnregistrer.Click
+        Me.dBindProfil.EndEdit()
+        Me._Profil.Save()
         AffectationUsers.Save(Me._Profil, Me._ElementsSelect)
         Me.OnProfilUpdated(New ProfilUpdatedEventArgs(Me._Profil, GallaTor.Objets.Core.ActionRealiseSurObjet.Update))
         Me.Close()
