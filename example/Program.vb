@@ -71,7 +71,7 @@ Namespace Example
 
         Public Sub New()
             Text = "Sélecteurs"
-            ClientSize = New Size(560, 360)
+            ClientSize = New Size(760, 360)
             Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
             panel.Controls.AddRange(New Control() {Tiers, Detenteur, Organisme, Departement, ExtendedTiers})
             Controls.Add(panel)

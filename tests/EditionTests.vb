@@ -43,7 +43,7 @@ Friend Module EditionFixture
         Envoi(1, "FR67000003", 200, 1, False, "")
     End Sub
 
-    Private Sub Envoi(modele As Integer, tiers As String, joursAvant As Integer, rang As Integer, suivi As Boolean, code As String)
+    Friend Sub Envoi(modele As Integer, tiers As String, joursAvant As Integer, rang As Integer, suivi As Boolean, code As String)
         Store.Editions.Add(New EditionHistorique With {.IdHistorique = Store.Editions.Count + 1, .IdEdition = modele, .Annee = An,
             .IdentifiantTiers = tiers, .DateHeureEdition = Date.Now.AddDays(-joursAvant), .Rang = rang, .SuiviReponse = suivi, .CodeReponse = code})
     End Sub
@@ -361,10 +361,13 @@ Public Class EnregistreReponsesTests
         Assert.Equal("", Store.Editions(1).CodeReponse)
         Clique(frm, "Btn_Rechercher")
         Assert.Equal({"FR67000005", "FR67000006"}, Colonne(Find(Of DataGridView)(frm, "Grid_Eleveur"), 1))
+        Clique(frm, "btnSelectAll")
+        Clique(frm, "Btn_Validation")
+        Assert.Equal({"OK", "OK"}, {Store.Editions(3).CodeReponse, Store.Editions(4).CodeReponse})
     End Sub
 
     <Fact>
-    Public Sub ReeditionReprintsTheTickedLettersAsTheyWere()
+    Public Sub ReeditionReprintsTheTickedLettersAsTheyWereButNoneOfATemplateWithoutReprint()
         Dim frm = Ecran()
         CliqueCase(Find(Of DataGridView)(frm, "Grid_Eleveur"), 0)
         Clique(frm, "Btn_Reedition")
@@ -372,6 +375,14 @@ Public Class EnregistreReponsesTests
         Assert.Contains("FR67000003 EARL Weber", lettre)
         Assert.Contains("Relance n° 1", lettre)
         Assert.Equal(9, Store.Editions.Count)
+        Envoi(3, "FR67000005", 30, 1, True, "")
+        Dim combo = Find(Of ComboBox)(frm, "Combo_Document")
+        combo.SelectedIndex = combo.FindStringExact("Prophylaxie laitiers")
+        Clique(frm, "Btn_Rechercher")
+        Clique(frm, "btnSelectAll")
+        Assert.Equal({"FR67000005"}, Colonne(Find(Of DataGridView)(frm, "Grid_Eleveur"), 1))
+        Clique(frm, "Btn_Reedition")
+        Assert.Single(Lettres(_Dossier))
     End Sub
 
 End Class

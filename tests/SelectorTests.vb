@@ -87,9 +87,10 @@ Public Class ExtendedTiersSelectorTests
     End Sub
 
     <Fact>
-    Public Sub UnknownNumberRaisesRechercheNonTrouveAfterTheMessage()
+    Public Sub UnknownNumberAfterAFoundOneRaisesRechercheNonTrouveAfterTheMessageAndEmptiesThePanel()
         SignIn()
         Dim ctl = Host(New ExtendedTiersSelector())
+        ctl.SetNumTiers(New IdentifiantTiers("67000001", TypeTiersEnum.Cheptel), True)
         Dim notFound As Boolean
         AddHandler ctl.RechercheNonTrouve, Sub() notFound = True
         Dim message = CloseNextModal()
@@ -97,6 +98,8 @@ Public Class ExtendedTiersSelectorTests
         Assert.True(notFound)
         Assert.Contains("Tiers inconnu", message())
         Assert.Null(ctl.Tiers)
+        Assert.All({"lblCoordonnees", "lblTelephone1", "lblTypeTiers", "lblCategorie", "lblCodeOctagri"}, Sub(name) Assert.Equal("", Find(Of Control)(ctl, name).Text))
+        Assert.False(Find(Of CheckBox)(ctl, "ckBovins").Checked)
     End Sub
 
 End Class

@@ -216,10 +216,9 @@ Namespace GallaTor.Winforms.KryptonToolkit.Controls
             _Aide.SetToolTip(_Aucun, "Ne rien sélectionner")
             AddHandler _Tout.Click, Sub() RaiseEvent SelectAll(Me, EventArgs.Empty)
             AddHandler _Aucun.Click, Sub() RaiseEvent SelectNone(Me, EventArgs.Empty)
-            LinkedElementsCount = 0
         End Sub
 
-        ''' <summary>The rows of the linked list; with none, both buttons are off.</summary>
+        ''' <summary>The rows of the linked list, once a screen sets it; with none, both buttons are off.</summary>
         Public Property LinkedElementsCount As Integer
             Get
                 Return CInt(_Tout.Tag)

@@ -6,6 +6,11 @@ Namespace Krypton.Toolkit
     Public Class KryptonLabel
         Inherits Label
 
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            MyBase.OnBindingContextChanged(e)
+            BindingClearing.Follow(Me)
+        End Sub
+
         Public Sub New()
             AutoSize = True
             Values = New LabelValues(Me)

@@ -6,6 +6,11 @@ Namespace Krypton.Toolkit
     Public Class KryptonWrapLabel
         Inherits Label
 
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            MyBase.OnBindingContextChanged(e)
+            BindingClearing.Follow(Me)
+        End Sub
+
         Public Property LabelStyle As LabelStyle
 
     End Class

@@ -216,7 +216,7 @@ Namespace Lordaren.InterServices.Objets
 
         Public ReadOnly Property AdresseCompleteAvecPaysFormatted As String
             Get
-                Return String.Join(Environment.NewLine, Adresse, CodePostal & " " & Commune, "FRANCE")
+                Return String.Join(Environment.NewLine, Denomination, Adresse, CodePostal & " " & Commune, "FRANCE")
             End Get
         End Property
 

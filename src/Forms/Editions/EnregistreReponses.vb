@@ -99,8 +99,8 @@ Partial Public NotInheritable Class EnregistreReponses
 	End Sub
 
 	Private Sub Btn_Reedition_Click(ByVal sender As Object, ByVal e As EventArgs)
-		' Réédite les courriers sélectionnés ; rien sans courrier chargé.
-		If UIWorker.Publipostage Is Nothing Then Exit Sub
+		' Réédite les courriers sélectionnés ; rien sans courrier chargé, ni pour un modèle sans réédition.
+		If UIWorker.Publipostage Is Nothing OrElse Not UIWorker.Publipostage.Modele.HasReedition Then Exit Sub
 		ConnectBaseFormEvents(UIWorker.Publipostage)
 		UIWorker.Publipostage.Print()
 		DisconnectBaseFormEvents(UIWorker.Publipostage)
