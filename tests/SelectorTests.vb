@@ -2,6 +2,8 @@ Imports System.Reflection
 Imports GallaTor.Objets.References
 Imports Lordaren.InterServices.Objets
 Imports Lordaren.Winforms.KryptonToolkit.Controls
+Imports Lordaren.Apps.GestIpg
+Imports Microsoft.Extensions.DependencyInjection
 Imports Xunit
 
 Public Class TiersSelectorTests
@@ -68,9 +70,50 @@ Public Class TiersSelectorTests
         Assert.Equal("E", Find(Of TextBox)(ctl, "txtEnteteNumero").Text)
     End Sub
 
+    <Fact>
+    Public Sub NumeroTiersOfAnotherTypeSelectsThatTypeAndLoadsTheTiers()
+        SignIn()
+        InMemoryDatabase.Store.Tiers.Add(NewTiers(TypeTiersEnum.EntrepriseAgricole, "000001234", "", "SCEA Les Vergers", "2012-06-01", "", False))
+        Dim ctl = Host(New TiersSelector())
+        ctl.NumeroTiers = New IdentifiantTiers("000001234", TypeTiersEnum.EntrepriseAgricole)
+        Assert.Equal(TypeTiersEnum.EntrepriseAgricole, ctl.TypeSelectedTiers)
+        Assert.Equal("000001234", Find(Of TextBox)(ctl, "txtNumTiers").Text)
+        Assert.Equal("SCEA Les Vergers", ctl.Tiers.Denomination)
+    End Sub
+
+    ''' <summary>A host's loader whose database fails on the first call only.</summary>
+    Private Class FailingOnceLoader
+        Implements ITiersLoader
+        Private _Failed As Boolean
+        Public Function LoadTiers(numero As IdentifiantTiers) As Tiers Implements ITiersLoader.LoadTiers
+            If Not _Failed Then _Failed = True : Throw New InvalidOperationException("Base indisponible")
+            Return New TiersLoader().LoadTiers(numero)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub ALoadThatFailsDoesNotBlockTheNextLoad()
+        SignIn()
+        Dim services As New ServiceCollection()
+        services.AddSingleton(New GestIpgRuntimeSettings With {.User = InMemoryDatabase.Store.Users.Single()})
+        services.AddSingleton(Of ITiersLoader, FailingOnceLoader)()
+        GallaTor.Winforms.KryptonToolkit.Controls.KryptonUserControl.Services = services.BuildServiceProvider()
+        Dim ctl = Host(New TiersSelector())
+        Assert.Throws(Of InvalidOperationException)(Sub() ctl.NumeroTiers = New IdentifiantTiers("67000001", TypeTiersEnum.Cheptel))
+        ctl.LoadTiers()
+        Assert.Equal("GAEC du Moulin", ctl.Tiers.Denomination)
+    End Sub
+
 End Class
 
 Public Class ExtendedTiersSelectorTests
+
+    <Fact>
+    Public Sub TheDesignerKeepsAutoLoadTiersSetToTrue()
+        SignIn()
+        Dim ctl As New ExtendedTiersSelector With {.AutoLoadTiers = True}
+        Assert.True(ComponentModel.TypeDescriptor.GetProperties(ctl)(NameOf(ctl.AutoLoadTiers)).ShouldSerializeValue(ctl))
+    End Sub
 
     <Fact>
     Public Sub SetNumTiersShowsTheTiersAndRaisesRechercheTrouve()

@@ -142,7 +142,7 @@ Namespace Controls
 
         <Browsable(True)>
         <Category("Apparence")>
-        <DefaultValue("Comptabilit�")>
+        <DefaultValue("Dept.")>
         <Bindable(True)>
         Public Property Titre As String
             Get

@@ -115,7 +115,7 @@ Namespace Controls
 
         <System.ComponentModel.Browsable(True),
          System.ComponentModel.Category("Comportement du contrôle"),
-         System.ComponentModel.DefaultValue(True),
+         System.ComponentModel.DefaultValue(False),
          System.ComponentModel.Bindable(True)>
         Public Property AutoLoadTiers As Boolean
             Get

@@ -124,7 +124,7 @@ Public NotInheritable Class TiersDetenteurSelector : Inherits KryptonUserControl
     End Property
 
     <Browsable(True), Category("Apparence"),
-     DefaultValue("Comptabilité"),
+     DefaultValue("Détenteur"),
      Bindable(True)>
     Public Property Titre() As String
         Get

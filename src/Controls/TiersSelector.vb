@@ -373,8 +373,9 @@ Namespace Controls
                     UpdateTextboxContent()
                     ResetTiers() ' on reset le tiers
                 Else
-                    _NumeroTiers = Value ' on lance le process de sélection du type de tiers en conformité avec le numéro de tiers transmis
-                    SelectTypeTiers(Value.TypeTiers)
+                    ' The type is selected first, since a change of type clears the number.
+                    SelectTypeTiers(Value.TypeTiers) ' on lance le process de sélection du type de tiers en conformité avec le numéro de tiers transmis
+                    _NumeroTiers = Value
                     UpdateTextboxContent()
                     ' LoadTiers does nothing when the number is invalid or a load is locked.
                     LoadTiers()
@@ -542,10 +543,10 @@ Namespace Controls
         ''' <param name="sender">Send de la modif</param>
         ''' <param name="e">Args de la modif</param>
         Private Sub txtPaysTiers_TextChanged(sender As Object, e As EventArgs) Handles txtEnteteNumero.TextChanged
-            ' The header reacts only at exactly two characters. "FR" truncates the number to 8
-            ' characters and sets the limit to 8; other two-letter headers fall back to the
-            ' MaxLength property.
-            If txtEnteteNumero.Text.Length = 2 Then
+            ' The header reacts at two characters and at the one-letter "E". "FR" truncates the
+            ' number to 8 characters and sets the limit to 8, "E" to 9; other two-letter headers
+            ' fall back to the MaxLength property.
+            If txtEnteteNumero.Text.Length = 2 Or txtEnteteNumero.Text = "E" Then
                 If txtEnteteNumero.Text = "FR" Then
                     If txtNumTiers.Text.Length > 8 Then
                         txtNumTiers.Text = txtNumTiers.Text.Substring(0, 8)
@@ -845,22 +846,26 @@ Namespace Controls
                _LockLoadTiers OrElse _TiersLoading Then Exit Sub
 
             _TiersLoading = True ' On verrouille le tiers en cours de chargement
-            OnTiersLoading(New TiersEventArgs(numero)) ' On signale le début du chargement
-            ' The loader is resolved on each load; GetRequiredService throws when ITiersLoader is
-            ' not registered.
-            Dim tmp As Tiers = Services.GetRequiredService(Of ITiersLoader)().LoadTiers(numero)
-            ' A Nothing result counts as not found. TiersNotFound is raised before ResetTiers, so
-            ' its handlers still see any previously loaded tiers in Tiers. ResetTiers then raises
-            ' TiersErased for it.
-            If tmp IsNot Nothing Then ' Si j'ai trouvé un tier dans l'application 
-                ' The field is set before TiersLoaded is raised, so handlers can read Tiers.
-                _Tiers = tmp
-                OnTiersLoaded(New TiersEventArgs(numero)) ' On signale que le chargement est réussi
-            Else 'Si pas de tiers
-                OnTiersNotFound(New TiersEventArgs(numero))
-                ResetTiers()
-            End If
-            _TiersLoading = False
+            Try
+                OnTiersLoading(New TiersEventArgs(numero)) ' On signale le début du chargement
+                ' The loader is resolved on each load; GetRequiredService throws when ITiersLoader is
+                ' not registered.
+                Dim tmp As Tiers = Services.GetRequiredService(Of ITiersLoader)().LoadTiers(numero)
+                ' A Nothing result counts as not found. TiersNotFound is raised before ResetTiers, so
+                ' its handlers still see any previously loaded tiers in Tiers. ResetTiers then raises
+                ' TiersErased for it.
+                If tmp IsNot Nothing Then ' Si j'ai trouvé un tier dans l'application 
+                    ' The field is set before TiersLoaded is raised, so handlers can read Tiers.
+                    _Tiers = tmp
+                    OnTiersLoaded(New TiersEventArgs(numero)) ' On signale que le chargement est réussi
+                Else 'Si pas de tiers
+                    OnTiersNotFound(New TiersEventArgs(numero))
+                    ResetTiers()
+                End If
+            Finally
+                ' The lock is released even when the loader throws, so later loads still run.
+                _TiersLoading = False
+            End Try
         End Sub
 
         ''' <summary>

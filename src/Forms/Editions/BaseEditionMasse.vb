@@ -172,9 +172,12 @@ Public MustInherit Class BaseEditionMasse
             ' Base form events are attached only for the length of Print and detached afterwards,
             ' so repeated prints do not stack handlers.
             Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
-            Me.UIWorker.Publipostage.Print()
-            Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
-            Me.CursorSetDefaut()
+            Try
+                Me.UIWorker.Publipostage.Print()
+            Finally
+                Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+                Me.CursorSetDefaut()
+            End Try
         End If
 
     End Sub

@@ -71,10 +71,12 @@ Public NotInheritable Class EditionPonctuelle
     Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
 
     ' ctlTiers has AutoLoadTiers off, so Tiers must be loaded explicitly before it is read.
-    Me.ctlTiers.LoadTiers()
-    Me.UIWorker.Ajouter(Me.ctlTiers.Tiers)
-
-    Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+    Try
+      Me.ctlTiers.LoadTiers()
+      Me.UIWorker.Ajouter(Me.ctlTiers.Tiers)
+    Finally
+      Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+    End Try
     Me.CompteElements()
 
     Me.ctlTiers.Focus()
@@ -91,8 +93,11 @@ Public NotInheritable Class EditionPonctuelle
     If Item IsNot Nothing Then
 
       Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
-      Me.UIWorker.Supprimer(Item)
-      Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+      Try
+        Me.UIWorker.Supprimer(Item)
+      Finally
+        Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+      End Try
 
       Me.ctlTiers.Reset()
       Me.CompteElements()
@@ -104,11 +109,14 @@ Public NotInheritable Class EditionPonctuelle
   Private Sub Btn_Print_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Print.Click
 
     Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
-    ' This overrides whatever AvecSuiviReponse LoadPublipostage set, using the box's current
-    ' state.
-    Me.UIWorker.Publipostage.AvecSuiviReponse = Me.Ck_SuiviReponse.Checked
-    Me.UIWorker.Publipostage.Print()
-    Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+    Try
+      ' This overrides whatever AvecSuiviReponse LoadPublipostage set, using the box's current
+      ' state.
+      Me.UIWorker.Publipostage.AvecSuiviReponse = Me.Ck_SuiviReponse.Checked
+      Me.UIWorker.Publipostage.Print()
+    Finally
+      Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+    End Try
 
   End Sub
 
@@ -174,7 +182,7 @@ Public NotInheritable Class EditionPonctuelle
       End If
 
       Me.Btn_Supprimer.Enabled = Me.UIWorker.Publipostage.NombreTotal > 0
-      Me.Ck_SuiviReponse.Enabled = True
+      Me.Ck_SuiviReponse.Enabled = Not Me.UIWorker.Publipostage.IsPrinting
 
     End If
 

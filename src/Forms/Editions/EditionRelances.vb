@@ -119,19 +119,22 @@ Namespace Forms.Editions
                 ' Base form events are connected only while the worker runs, so the form shows its
                 ' progress and messages for this call only.
                 Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
-                ' Ajout du 13/02/08
-                If (String.IsNullOrEmpty(Txt_MaxElev.Text)) Then
-                    ' An empty maximum is sent as 0. The day count relies on the Leave handler
-                    ' restoring "30" when the box is left empty.
-                    Me.UIWorker.RechercheRelance(0, CInt(Me.Txt_NbJours.Text))
-                Else
-                    Me.UIWorker.RechercheRelance(CInt(Me.Txt_MaxElev.Text), CInt(Me.Txt_NbJours.Text))
-                End If
-                ' The search replaces the worker's items, so the grid is rebound to show the new
-                ' result.
-                Me.dBind_Elements.DataSource = Me.UIWorker.Items
-                ' Fin de l'ajout du 13/02/08
-                Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+                Try
+                    ' Ajout du 13/02/08
+                    If (String.IsNullOrEmpty(Txt_MaxElev.Text)) Then
+                        ' An empty maximum is sent as 0. The day count relies on the Leave handler
+                        ' restoring "30" when the box is left empty.
+                        Me.UIWorker.RechercheRelance(0, CInt(Me.Txt_NbJours.Text))
+                    Else
+                        Me.UIWorker.RechercheRelance(CInt(Me.Txt_MaxElev.Text), CInt(Me.Txt_NbJours.Text))
+                    End If
+                    ' The search replaces the worker's items, so the grid is rebound to show the new
+                    ' result.
+                    Me.dBind_Elements.DataSource = Me.UIWorker.Items
+                    ' Fin de l'ajout du 13/02/08
+                Finally
+                    Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+                End Try
                 Me.CompteElements()
             End If
         End Sub
@@ -145,8 +148,11 @@ Namespace Forms.Editions
         Private Sub Btn_Print_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Print.Click
             If (Me.UIWorker.Publipostage IsNot Nothing) Then
                 Me.ConnectBaseFormEvents(Me.UIWorker.Publipostage)
-                Me.UIWorker.Publipostage.PrintRelance()
-                Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+                Try
+                    Me.UIWorker.Publipostage.PrintRelance()
+                Finally
+                    Me.DisconnectBaseFormEvents(Me.UIWorker.Publipostage)
+                End Try
             End If
         End Sub
 
@@ -258,15 +264,15 @@ Namespace Forms.Editions
         '****************************************************
 
         Private Sub dBind_Courrier_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dBind_Courrier.CurrentChanged
-            ' The old recipients are cleared first, so the grid stays empty if no template is
-            ' selected or loading fails.
+            ' The old recipients are cleared first, so the grid stays empty if no template or no
+            ' year is selected, or loading fails.
             Me.dBind_Elements.DataSource = GetType(ITiersInformation)
-            If (Me.dBind_Courrier.Current Is Nothing) Then
+            If (Me.dBind_Courrier.Current Is Nothing OrElse Me.ctlAnnee.Annee Is Nothing) Then
                 Me.UIWorker.ResetPublipostage()
             Else
                 Dim modeleEdition As BaseModeleEdition = CType(Me.dBind_Courrier.Current, BaseModeleEdition)
-                ' The year comes from the selector; LoadEditions only binds templates when a year
-                ' is set.
+                ' The year comes from the selector. It is checked above, since LoadEditions keeps
+                ' the bound templates when the year is cleared.
                 Me.UIWorker.LoadPublipostage(modeleEdition, Me.ctlAnnee.Annee.ToOldAnnee())
                 Me.Grid_Eleveur.AutoGenerateColumns = False
                 Me.dBind_Elements.DataSource = Me.UIWorker.Items

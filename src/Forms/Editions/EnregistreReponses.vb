@@ -93,8 +93,11 @@ Partial Public NotInheritable Class EnregistreReponses
 	Private Sub Btn_Validation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Validation.Click
 		' Worker events reach the form only for the duration of the call.
 		ConnectBaseFormEvents(UIWorker.Publipostage)
-		UIWorker.EnregistreReponse("OK")
-		DisconnectBaseFormEvents(UIWorker.Publipostage)
+		Try
+			UIWorker.EnregistreReponse("OK")
+		Finally
+			DisconnectBaseFormEvents(UIWorker.Publipostage)
+		End Try
 		CompteElements()
 	End Sub
 
@@ -102,16 +105,22 @@ Partial Public NotInheritable Class EnregistreReponses
 		' Réédite les courriers sélectionnés ; rien sans courrier chargé, ni pour un modèle sans réédition.
 		If UIWorker.Publipostage Is Nothing OrElse Not UIWorker.Publipostage.Modele.HasReedition Then Exit Sub
 		ConnectBaseFormEvents(UIWorker.Publipostage)
-		UIWorker.Publipostage.Print()
-		DisconnectBaseFormEvents(UIWorker.Publipostage)
+		Try
+			UIWorker.Publipostage.Print()
+		Finally
+			DisconnectBaseFormEvents(UIWorker.Publipostage)
+		End Try
 		CompteElements()
 	End Sub
 
 	Private Sub Btn_Rechercher_Click(sender As Object, e As EventArgs) Handles Btn_Rechercher.Click
 		ConnectBaseFormEvents(UIWorker.Publipostage)
-		UIWorker.RechercheNonReponse(ctlDepartement.Departement)
-		dBind_Reponses.DataSource = UIWorker.Items
-		DisconnectBaseFormEvents(UIWorker.Publipostage)
+		Try
+			UIWorker.RechercheNonReponse(ctlDepartement.Departement)
+			dBind_Reponses.DataSource = UIWorker.Items
+		Finally
+			DisconnectBaseFormEvents(UIWorker.Publipostage)
+		End Try
 		CompteElements()
 	End Sub
 

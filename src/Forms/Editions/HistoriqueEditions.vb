@@ -36,7 +36,7 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
         ' and a domain with no registered worker throws here.
         UIWorker = ServiceProviderKeyedServiceExtensions.GetRequiredKeyedService(Of IHistoriqueEditionsUIWorker)(Me.Services, Domaine)
         ResetData()
-        dBind_Editions.DataSource = GetType(ITiersInformation)
+        dBind_Editions.DataSource = GetType(BaseEditHistoView)
         With SelectionTiers
             .SelectTypeTiers(UIWorker.TypeTiersDefaut)
             .AllowedTiers = UIWorker.AllowedTiers
@@ -77,7 +77,7 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
     End Sub
 
     Private Sub SelectionCheptel_RechercheNonTrouve(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.RechercheNonTrouve
-        Btn_Reedition.Enabled = True
+        Btn_Reedition.Enabled = False
         ' The sort is cleared before the source is dropped, so no sort is left over for the next
         ' list.
         dBind_Editions.Sort = String.Empty
