@@ -505,7 +505,7 @@ Namespace Controls
         ''' </summary>
         ''' <param name="sender">INherited Object</param>
         ''' <param name="e">Arg event Enter</param>
-        Private Sub txtPaysTiers_Enter(sender As Object, e As EventArgs) Handles txtEnteteNumero.Enter
+        Private Sub txtEnteteNumero_Enter(sender As Object, e As EventArgs) Handles txtEnteteNumero.Enter
             txtEnteteNumero.SelectAll()
         End Sub
 
@@ -514,7 +514,7 @@ Namespace Controls
         ''' </summary>
         ''' <param name="sender">Sender KeyboardEvent</param>
         ''' <param name="e">Arg KeyboardEvent</param>
-        Private Sub txtPaysTiers_KeyDown(sender As Object, e As KeyEventArgs) Handles txtEnteteNumero.KeyDown
+        Private Sub txtEnteteNumero_KeyDown(sender As Object, e As KeyEventArgs) Handles txtEnteteNumero.KeyDown
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Return Then
                 e.SuppressKeyPress = True
                 SendKeys.Send("{TAB}")
@@ -530,7 +530,7 @@ Namespace Controls
         ''' </summary>
         ''' <param name="sender">Sender KeyboardEvent</param>
         ''' <param name="e">Arg KeyboardEvent</param>
-        Private Sub txtPaysTiers_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEnteteNumero.KeyPress
+        Private Sub txtEnteteNumero_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEnteteNumero.KeyPress
             If _HandleKeyPress Then
                 e.Handled() = True
                 _HandleKeyPress = False
@@ -542,7 +542,7 @@ Namespace Controls
         ''' </summary>
         ''' <param name="sender">Send de la modif</param>
         ''' <param name="e">Args de la modif</param>
-        Private Sub txtPaysTiers_TextChanged(sender As Object, e As EventArgs) Handles txtEnteteNumero.TextChanged
+        Private Sub txtEnteteNumero_TextChanged(sender As Object, e As EventArgs) Handles txtEnteteNumero.TextChanged
             ' The header reacts at two characters and at the one-letter "E". "FR" truncates the
             ' number to 8 characters and sets the limit to 8, "E" to 9; other two-letter headers
             ' fall back to the MaxLength property.

@@ -322,7 +322,7 @@ Public MustInherit Class BaseEditionMasse
     ''' <summary>
     ''' Any category change reloads the template list, not the recipients.
     ''' </summary>
-    Private Sub Ck_ElevCPLV_CheckedChanged(sender As Object, e As EventArgs) Handles ckElevCPLV.CheckedChanged, ckElevCPV.CheckedChanged, ckElevHCP.CheckedChanged, ckElevCPL.CheckedChanged
+    Private Sub ckElev_CheckedChanged(sender As Object, e As EventArgs) Handles ckElevCPLV.CheckedChanged, ckElevCPV.CheckedChanged, ckElevHCP.CheckedChanged, ckElevCPL.CheckedChanged
         LoadEditions()
     End Sub
 

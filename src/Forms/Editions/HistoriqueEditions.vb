@@ -70,13 +70,13 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
 
 #Region " Gestion de la sélection d'un cheptel "
 
-    Private Sub SelectionCheptel_NouvelleRecherche(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.NouvelleRecherche
+    Private Sub SelectionTiers_NouvelleRecherche(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.NouvelleRecherche
         ' The hourglass set here is cleared only by the found and not-found handlers.
         CursorSetHourglass()
         Btn_Reedition.Enabled = False
     End Sub
 
-    Private Sub SelectionCheptel_RechercheNonTrouve(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.RechercheNonTrouve
+    Private Sub SelectionTiers_RechercheNonTrouve(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.RechercheNonTrouve
         Btn_Reedition.Enabled = False
         ' The sort is cleared before the source is dropped, so no sort is left over for the next
         ' list.
@@ -87,7 +87,7 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
         SelectionTiers.Focus()
     End Sub
 
-    Private Sub SelectionCheptel_RechercheTrouve(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.RechercheTrouve
+    Private Sub SelectionTiers_RechercheTrouve(ByVal sender As Object, ByVal e As EventArgs) Handles SelectionTiers.RechercheTrouve
         LoadEditions()
         CursorSetDefaut()
         SelectionTiers.Focus()
@@ -239,7 +239,7 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
         End Select
     End Sub
 
-    Private Sub dBindListeEditions_CurrentChanged(sender As Object, e As EventArgs) Handles dBind_Editions.CurrentChanged
+    Private Sub dBind_Editions_CurrentChanged(sender As Object, e As EventArgs) Handles dBind_Editions.CurrentChanged
         MajBoutons()
     End Sub
 

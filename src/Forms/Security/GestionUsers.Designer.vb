@@ -20,7 +20,7 @@ Partial Class GestionUsers
         Dim DataGridViewCellStyle4 As DataGridViewCellStyle = New DataGridViewCellStyle()
         Me.Btn_Fermer = New Krypton.Toolkit.KryptonButton()
         Me.btnSuppr = New Krypton.Toolkit.KryptonButton()
-        Me.dGrid_Profils = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
+        Me.dGrid_Utilisateurs = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
         Me.col_Active = New DataGridViewCheckBoxColumn()
         Me.col_Nom = New DataGridViewTextBoxColumn()
         Me.col_Prenom = New DataGridViewTextBoxColumn()
@@ -34,7 +34,7 @@ Partial Class GestionUsers
         Me.btnModifUser = New Krypton.Toolkit.KryptonButton()
         Me.btnNew = New Krypton.Toolkit.KryptonButton()
         Me.KryptonLabel1 = New Krypton.Toolkit.KryptonLabel()
-        CType(Me.dGrid_Profils, ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dGrid_Utilisateurs, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dBindUtilisateurs, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.KryptonGroup1, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.KryptonGroup1.Panel, ComponentModel.ISupportInitialize).BeginInit()
@@ -65,31 +65,31 @@ Partial Class GestionUsers
         Me.btnSuppr.Values.Image = CType(resources.GetObject("btnSuppr.Values.Image"), Image)
         Me.btnSuppr.Values.Text = "Supprimer cet utilisateur"
         '
-        'dGrid_Profils
+        'dGrid_Utilisateurs
         '
-        Me.dGrid_Profils.AllowUserToAddRows = False
-        Me.dGrid_Profils.AllowUserToDeleteRows = False
-        Me.dGrid_Profils.AllowUserToResizeRows = False
+        Me.dGrid_Utilisateurs.AllowUserToAddRows = False
+        Me.dGrid_Utilisateurs.AllowUserToDeleteRows = False
+        Me.dGrid_Utilisateurs.AllowUserToResizeRows = False
         DataGridViewCellStyle1.BackColor = Color.White
         DataGridViewCellStyle1.SelectionBackColor = Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(105, Byte), Integer), CType(CType(198, Byte), Integer))
         DataGridViewCellStyle1.SelectionForeColor = Color.White
-        Me.dGrid_Profils.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.dGrid_Profils.Anchor = CType(((AnchorStyles.Top Or AnchorStyles.Bottom) _
+        Me.dGrid_Utilisateurs.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dGrid_Utilisateurs.Anchor = CType(((AnchorStyles.Top Or AnchorStyles.Bottom) _
                     Or AnchorStyles.Left) _
                     Or AnchorStyles.Right, AnchorStyles)
-        Me.dGrid_Profils.AutoGenerateColumns = False
-        Me.dGrid_Profils.BorderStyle = BorderStyle.None
-        Me.dGrid_Profils.Columns.AddRange(New DataGridViewColumn() {Me.col_Active, Me.col_Nom, Me.col_Prenom, Me.Col_WindowsIdentity, Me.col_LibelleOrganismeNomCourt, Me.col_NombreProfils})
-        Me.dGrid_Profils.DataSource = Me.dBindUtilisateurs
-        Me.dGrid_Profils.DisableContextMenu = False
-        Me.dGrid_Profils.DisableTopLeftMenu = False
-        Me.dGrid_Profils.Location = New Point(3, 33)
-        Me.dGrid_Profils.Name = "dGrid_Profils"
-        Me.dGrid_Profils.ReadOnly = True
-        Me.dGrid_Profils.RowHeadersWidth = 20
-        Me.dGrid_Profils.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        Me.dGrid_Profils.Size = New Size(754, 224)
-        Me.dGrid_Profils.TabIndex = 2
+        Me.dGrid_Utilisateurs.AutoGenerateColumns = False
+        Me.dGrid_Utilisateurs.BorderStyle = BorderStyle.None
+        Me.dGrid_Utilisateurs.Columns.AddRange(New DataGridViewColumn() {Me.col_Active, Me.col_Nom, Me.col_Prenom, Me.Col_WindowsIdentity, Me.col_LibelleOrganismeNomCourt, Me.col_NombreProfils})
+        Me.dGrid_Utilisateurs.DataSource = Me.dBindUtilisateurs
+        Me.dGrid_Utilisateurs.DisableContextMenu = False
+        Me.dGrid_Utilisateurs.DisableTopLeftMenu = False
+        Me.dGrid_Utilisateurs.Location = New Point(3, 33)
+        Me.dGrid_Utilisateurs.Name = "dGrid_Utilisateurs"
+        Me.dGrid_Utilisateurs.ReadOnly = True
+        Me.dGrid_Utilisateurs.RowHeadersWidth = 20
+        Me.dGrid_Utilisateurs.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        Me.dGrid_Utilisateurs.Size = New Size(754, 224)
+        Me.dGrid_Utilisateurs.TabIndex = 2
         '
         'col_Active
         '
@@ -165,7 +165,7 @@ Partial Class GestionUsers
         Me.KryptonGroup1.Panel.Controls.Add(Me.btnModifUser)
         Me.KryptonGroup1.Panel.Controls.Add(Me.btnNew)
         Me.KryptonGroup1.Panel.Controls.Add(Me.KryptonLabel1)
-        Me.KryptonGroup1.Panel.Controls.Add(Me.dGrid_Profils)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.dGrid_Utilisateurs)
         Me.KryptonGroup1.Panel.Controls.Add(Me.Btn_Fermer)
         Me.KryptonGroup1.Panel.Controls.Add(Me.btnSuppr)
         Me.KryptonGroup1.Size = New Size(769, 328)
@@ -248,7 +248,7 @@ Partial Class GestionUsers
         Me.StartPosition = FormStartPosition.CenterParent
         Me.Text = "Autorisations - Gestion des utilisateurs"
         Me.Controls.SetChildIndex(Me.KryptonGroup1, 0)
-        CType(Me.dGrid_Profils, ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dGrid_Utilisateurs, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dBindUtilisateurs, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.KryptonGroup1.Panel, ComponentModel.ISupportInitialize).EndInit()
         Me.KryptonGroup1.Panel.ResumeLayout(False)
@@ -262,7 +262,7 @@ Partial Class GestionUsers
 
     Friend WithEvents Btn_Fermer As Krypton.Toolkit.KryptonButton
     Friend WithEvents btnSuppr As Krypton.Toolkit.KryptonButton
-    Friend WithEvents dGrid_Profils As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
+    Friend WithEvents dGrid_Utilisateurs As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
     Friend WithEvents dBindUtilisateurs As BindingSource
     Friend WithEvents KryptonGroup1 As Krypton.Toolkit.KryptonGroup
     Friend WithEvents KryptonLabel1 As Krypton.Toolkit.KryptonLabel

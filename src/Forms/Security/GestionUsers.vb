@@ -47,12 +47,12 @@ Public NotInheritable Class GestionUsers
         Using dlgUser As New MajUser(Services)
             ' The handler is attached before Init and removed before disposal, so every
             ' UserUpdated raised while the dialog lives updates _Users.
-            AddHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            AddHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
             dlgUser.InitNewUser()
 
             dlgUser.ShowDialog(InitialFormPosition.CenterScreenOnScreen, Me)
 
-            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
         End Using
 
     End Sub
@@ -66,7 +66,7 @@ Public NotInheritable Class GestionUsers
         ModifierProfils()
     End Sub
 
-    Private Sub dGrid_Profils_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dGrid_Profils.CellDoubleClick
+    Private Sub dGrid_Utilisateurs_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dGrid_Utilisateurs.CellDoubleClick
         ' Index 5 is col_NombreProfils, the sixth column in the designer's AddRange; reordering
         ' the columns changes which cell opens the profiles dialog. Every other column, and the
         ' row header (-1), opens the user dialog.
@@ -78,7 +78,7 @@ Public NotInheritable Class GestionUsers
         End If
     End Sub
 
-    Private Sub MajUser_RegisteredUserUpdatedEventArgs(sender As Object, e As Objets.Security.RegisteredUserUpdatedEventArgs)
+    Private Sub MajUser_UserUpdated(sender As Object, e As Objets.Security.RegisteredUserUpdatedEventArgs)
         ' _Users is Nothing after ResetUsers, so an update arriving then is ignored.
         If _Users Is Nothing OrElse e.CurrentUser Is Nothing Then Exit Sub
 
@@ -114,12 +114,12 @@ Public NotInheritable Class GestionUsers
         If UserLine Is Nothing Then Exit Sub
 
         Using dlgUser As New MajProfilsUser(Services)
-            AddHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            AddHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
             dlgUser.InitUser(UserLine)
 
             dlgUser.ShowDialog(InitialFormPosition.CenterScreenOnScreen, Me)
 
-            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
         End Using
     End Sub
 
@@ -128,12 +128,12 @@ Public NotInheritable Class GestionUsers
         If UserLine Is Nothing Then Exit Sub
 
         Using dlgUser As New MajUser(Services)
-            AddHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            AddHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
             dlgUser.InitUser(UserLine)
 
             dlgUser.ShowDialog(InitialFormPosition.CenterScreenOnScreen, Me)
 
-            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_RegisteredUserUpdatedEventArgs
+            RemoveHandler dlgUser.UserUpdated, AddressOf MajUser_UserUpdated
         End Using
 
     End Sub

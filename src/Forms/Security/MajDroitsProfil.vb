@@ -295,13 +295,13 @@ Public NotInheritable Class MajDroitsProfil
         MyBase.BeginLoadDataAction(e)
         Me.StatusSetInfo(FormIcons.Import, "Chargement des droits rattachables ...")
     End Sub
-    Private Sub dBind_RecusRattachees_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
+    Private Sub dBindElementsRattaches_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
 
         Me.MajAffiche()
 
     End Sub
 
-    Private Sub dBindCommandesEnCours_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
+    Private Sub dBindElementsDispo_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
 
         Me.MajAffiche()
 

@@ -26,10 +26,10 @@ Partial Public NotInheritable Class MajProfilsUser
 		Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
 		Me.txtPrenom = New GallaTor.Winforms.KryptonToolkit.Controls.LabeledTextBox()
 		Me.dBindUser = New System.Windows.Forms.BindingSource(Me.components)
-		Me.btnAjouterDroit = New Krypton.Toolkit.KryptonButton()
+		Me.btnAjouterProfil = New Krypton.Toolkit.KryptonButton()
 		Me.dGrid_ElementsDispo = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
 		Me.dBindElementsDispo = New System.Windows.Forms.BindingSource(Me.components)
-		Me.btnRetirerDroit = New Krypton.Toolkit.KryptonButton()
+		Me.btnRetirerProfil = New Krypton.Toolkit.KryptonButton()
 		Me.dGrid_ElementsRattachees = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
 		Me.dBindElementsRattaches = New System.Windows.Forms.BindingSource(Me.components)
 		Me.KryptonSplitContainer1 = New Krypton.Toolkit.KryptonSplitContainer()
@@ -89,16 +89,16 @@ Partial Public NotInheritable Class MajProfilsUser
 		'
 		Me.dBindUser.DataSource = GetType(Global.Lordaren.Progs.Objets.Security.RegisteredUser)
 		'
-		'btnAjouterDroit
+		'btnAjouterProfil
 		'
-		Me.btnAjouterDroit.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.btnAjouterDroit.Location = New System.Drawing.Point(8, 153)
-		Me.btnAjouterDroit.Name = "btnAjouterDroit"
-		Me.btnAjouterDroit.Size = New System.Drawing.Size(204, 26)
-		Me.btnAjouterDroit.TabIndex = 2
-		Me.btnAjouterDroit.Values.DropDownArrowColor = System.Drawing.Color.Empty
-		Me.btnAjouterDroit.Values.Image = CType(resources.GetObject("btnAjouterDroit.Values.Image"), System.Drawing.Image)
-		Me.btnAjouterDroit.Values.Text = "Ajouter ce profil à cet utilisateur"
+		Me.btnAjouterProfil.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+		Me.btnAjouterProfil.Location = New System.Drawing.Point(8, 153)
+		Me.btnAjouterProfil.Name = "btnAjouterProfil"
+		Me.btnAjouterProfil.Size = New System.Drawing.Size(204, 26)
+		Me.btnAjouterProfil.TabIndex = 2
+		Me.btnAjouterProfil.Values.DropDownArrowColor = System.Drawing.Color.Empty
+		Me.btnAjouterProfil.Values.Image = CType(resources.GetObject("btnAjouterProfil.Values.Image"), System.Drawing.Image)
+		Me.btnAjouterProfil.Values.Text = "Ajouter ce profil à cet utilisateur"
 		'
 		'dGrid_ElementsDispo
 		'
@@ -130,15 +130,15 @@ Partial Public NotInheritable Class MajProfilsUser
 		'
 		Me.dBindElementsDispo.DataSource = GetType(Global.Lordaren.Progs.Objets.Security.Profil)
 		'
-		'btnRetirerDroit
+		'btnRetirerProfil
 		'
-		Me.btnRetirerDroit.Location = New System.Drawing.Point(8, 34)
-		Me.btnRetirerDroit.Name = "btnRetirerDroit"
-		Me.btnRetirerDroit.Size = New System.Drawing.Size(204, 26)
-		Me.btnRetirerDroit.TabIndex = 2
-		Me.btnRetirerDroit.Values.DropDownArrowColor = System.Drawing.Color.Empty
-		Me.btnRetirerDroit.Values.Image = CType(resources.GetObject("btnRetirerDroit.Values.Image"), System.Drawing.Image)
-		Me.btnRetirerDroit.Values.Text = "Retirer ce profil de cet utilisateur"
+		Me.btnRetirerProfil.Location = New System.Drawing.Point(8, 34)
+		Me.btnRetirerProfil.Name = "btnRetirerProfil"
+		Me.btnRetirerProfil.Size = New System.Drawing.Size(204, 26)
+		Me.btnRetirerProfil.TabIndex = 2
+		Me.btnRetirerProfil.Values.DropDownArrowColor = System.Drawing.Color.Empty
+		Me.btnRetirerProfil.Values.Image = CType(resources.GetObject("btnRetirerProfil.Values.Image"), System.Drawing.Image)
+		Me.btnRetirerProfil.Values.Text = "Retirer ce profil de cet utilisateur"
 		'
 		'dGrid_ElementsRattachees
 		'
@@ -201,7 +201,7 @@ Partial Public NotInheritable Class MajProfilsUser
 		'KryptonGroup1.Panel
 		'
 		Me.KryptonGroup1.Panel.Controls.Add(Me.lblElementDispo)
-		Me.KryptonGroup1.Panel.Controls.Add(Me.btnAjouterDroit)
+		Me.KryptonGroup1.Panel.Controls.Add(Me.btnAjouterProfil)
 		Me.KryptonGroup1.Panel.Controls.Add(Me.dGrid_ElementsDispo)
 		Me.KryptonGroup1.Size = New System.Drawing.Size(750, 188)
 		Me.KryptonGroup1.StateCommon.Border.DrawBorders = CType((((Krypton.Toolkit.PaletteDrawBorders.Top Or Krypton.Toolkit.PaletteDrawBorders.Bottom) _
@@ -232,7 +232,7 @@ Partial Public NotInheritable Class MajProfilsUser
 		Me.KryptonGroup2.Panel.Controls.Add(Me.btnRetirerTout)
 		Me.KryptonGroup2.Panel.Controls.Add(Me.lblElementRattaches)
 		Me.KryptonGroup2.Panel.Controls.Add(Me.dGrid_ElementsRattachees)
-		Me.KryptonGroup2.Panel.Controls.Add(Me.btnRetirerDroit)
+		Me.KryptonGroup2.Panel.Controls.Add(Me.btnRetirerProfil)
 		Me.KryptonGroup2.Size = New System.Drawing.Size(750, 189)
 		Me.KryptonGroup2.StateCommon.Border.DrawBorders = CType((((Krypton.Toolkit.PaletteDrawBorders.Top Or Krypton.Toolkit.PaletteDrawBorders.Bottom) _
             Or Krypton.Toolkit.PaletteDrawBorders.Left) _
@@ -395,12 +395,12 @@ Partial Public NotInheritable Class MajProfilsUser
 
     Friend WithEvents dBindElementsDispo As System.Windows.Forms.BindingSource
     Friend WithEvents dGrid_ElementsDispo As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
-    Friend WithEvents btnAjouterDroit As Krypton.Toolkit.KryptonButton
+    Friend WithEvents btnAjouterProfil As Krypton.Toolkit.KryptonButton
     Friend WithEvents dGrid_ElementsRattachees As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
     Friend WithEvents dBindElementsRattaches As System.Windows.Forms.BindingSource
     Friend WithEvents dBindUser As System.Windows.Forms.BindingSource
     Friend WithEvents txtPrenom As GallaTor.Winforms.KryptonToolkit.Controls.LabeledTextBox
-    Friend WithEvents btnRetirerDroit As Krypton.Toolkit.KryptonButton
+    Friend WithEvents btnRetirerProfil As Krypton.Toolkit.KryptonButton
     Friend WithEvents KryptonSplitContainer1 As Krypton.Toolkit.KryptonSplitContainer
     Friend WithEvents KryptonGroup1 As Krypton.Toolkit.KryptonGroup
     Friend WithEvents KryptonGroup2 As Krypton.Toolkit.KryptonGroup

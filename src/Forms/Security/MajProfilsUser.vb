@@ -72,12 +72,12 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
 
     End Sub
 
-    Private Sub btnAjouterDroit_Click(sender As Object, e As EventArgs) Handles btnAjouterDroit.Click
+    Private Sub btnAjouterProfil_Click(sender As Object, e As EventArgs) Handles btnAjouterProfil.Click
         AjouterElement()
 
     End Sub
 
-    Private Sub btnRetirerDroit_Click(sender As Object, e As EventArgs) Handles btnRetirerDroit.Click
+    Private Sub btnRetirerProfil_Click(sender As Object, e As EventArgs) Handles btnRetirerProfil.Click
         RetirerElement()
 
     End Sub
@@ -126,8 +126,8 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
 #Region " METHODES "
 
     Private Sub MajAffiche()
-        btnAjouterDroit.Enabled = dBindElementsDispo.Current IsNot Nothing
-        btnRetirerDroit.Enabled = dBindElementsRattaches.Current IsNot Nothing
+        btnAjouterProfil.Enabled = dBindElementsDispo.Current IsNot Nothing
+        btnRetirerProfil.Enabled = dBindElementsRattaches.Current IsNot Nothing
         btnRetirerTout.Enabled = dBindElementsRattaches.Count > 0
         btnAnnuler.Enabled = _ElementsSelect IsNot Nothing
         btnEnregistrer.Enabled = _ElementsSelect IsNot Nothing
@@ -247,12 +247,12 @@ Public NotInheritable Class MajProfilsUser : Inherits GallaTor.Winforms.KryptonT
 
     End Sub
 
-    Private Sub dBind_RecusRattachees_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
+    Private Sub dBindElementsRattaches_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
         MajAffiche()
 
     End Sub
 
-    Private Sub dBindCommandesEnCours_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
+    Private Sub dBindElementsDispo_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
         MajAffiche()
 
     End Sub

@@ -30,10 +30,10 @@ Partial Public NotInheritable Class MajUsersProfil
         Dim dataGridViewCellStyle2 As DataGridViewCellStyle = New DataGridViewCellStyle()
         txtNomProfil = New LabeledTextBox()
         dBindProfil = New BindingSource(components)
-        btnAjouterDroit = New KryptonButton()
+        btnAjouterUser = New KryptonButton()
         dGrid_ElementsDispo = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
         dBindElementsDispo = New BindingSource(components)
-        btnRetirerDroit = New KryptonButton()
+        btnRetirerUser = New KryptonButton()
         dGrid_ElementsRattachees = New GallaTor.Winforms.KryptonToolkit.Controls.DataGridView()
         dBindElementsRattaches = New BindingSource(components)
         KryptonSplitContainer1 = New KryptonSplitContainer()
@@ -91,16 +91,16 @@ Partial Public NotInheritable Class MajUsersProfil
         ' 
         dBindProfil.DataSource = GetType(Lordaren.Progs.Objets.Security.Profil)
         ' 
-        ' btnAjouterDroit
+        ' btnAjouterUser
         ' 
-        btnAjouterDroit.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
-        btnAjouterDroit.Location = New Point(9, 149)
-        btnAjouterDroit.Name = "btnAjouterDroit"
-        btnAjouterDroit.Size = New Size(210, 26)
-        btnAjouterDroit.TabIndex = 2
-        btnAjouterDroit.Values.DropDownArrowColor = Color.Empty
-        btnAjouterDroit.Values.Image = CType(resources.GetObject("btnAjouterDroit.Values.Image"), Image)
-        btnAjouterDroit.Values.Text = "Ajouter cet utilisateur au profil"
+        btnAjouterUser.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
+        btnAjouterUser.Location = New Point(9, 149)
+        btnAjouterUser.Name = "btnAjouterUser"
+        btnAjouterUser.Size = New Size(210, 26)
+        btnAjouterUser.TabIndex = 2
+        btnAjouterUser.Values.DropDownArrowColor = Color.Empty
+        btnAjouterUser.Values.Image = CType(resources.GetObject("btnAjouterUser.Values.Image"), Image)
+        btnAjouterUser.Values.Text = "Ajouter cet utilisateur au profil"
         ' 
         ' dGrid_ElementsDispo
         ' 
@@ -130,15 +130,15 @@ Partial Public NotInheritable Class MajUsersProfil
         ' 
         dBindElementsDispo.DataSource = GetType(RegisteredUser)
         ' 
-        ' btnRetirerDroit
+        ' btnRetirerUser
         ' 
-        btnRetirerDroit.Location = New Point(8, 36)
-        btnRetirerDroit.Name = "btnRetirerDroit"
-        btnRetirerDroit.Size = New Size(211, 26)
-        btnRetirerDroit.TabIndex = 2
-        btnRetirerDroit.Values.DropDownArrowColor = Color.Empty
-        btnRetirerDroit.Values.Image = CType(resources.GetObject("btnRetirerDroit.Values.Image"), Image)
-        btnRetirerDroit.Values.Text = "Retirer cet utilisateur de ce profil"
+        btnRetirerUser.Location = New Point(8, 36)
+        btnRetirerUser.Name = "btnRetirerUser"
+        btnRetirerUser.Size = New Size(211, 26)
+        btnRetirerUser.TabIndex = 2
+        btnRetirerUser.Values.DropDownArrowColor = Color.Empty
+        btnRetirerUser.Values.Image = CType(resources.GetObject("btnRetirerUser.Values.Image"), Image)
+        btnRetirerUser.Values.Text = "Retirer cet utilisateur de ce profil"
         ' 
         ' dGrid_ElementsRattachees
         ' 
@@ -195,7 +195,7 @@ Partial Public NotInheritable Class MajUsersProfil
         ' KryptonGroup1.Panel
         ' 
         KryptonGroup1.Panel.Controls.Add(lblElementDispo)
-        KryptonGroup1.Panel.Controls.Add(btnAjouterDroit)
+        KryptonGroup1.Panel.Controls.Add(btnAjouterUser)
         KryptonGroup1.Panel.Controls.Add(dGrid_ElementsDispo)
         KryptonGroup1.Size = New Size(750, 184)
         KryptonGroup1.StateCommon.Border.DrawBorders = CType((((PaletteDrawBorders.Top Or PaletteDrawBorders.Bottom) Or PaletteDrawBorders.Left) Or PaletteDrawBorders.Right), PaletteDrawBorders)
@@ -222,7 +222,7 @@ Partial Public NotInheritable Class MajUsersProfil
         KryptonGroup2.Panel.Controls.Add(btnRetirerTout)
         KryptonGroup2.Panel.Controls.Add(lblElementRattaches)
         KryptonGroup2.Panel.Controls.Add(dGrid_ElementsRattachees)
-        KryptonGroup2.Panel.Controls.Add(btnRetirerDroit)
+        KryptonGroup2.Panel.Controls.Add(btnRetirerUser)
         KryptonGroup2.Size = New Size(750, 189)
         KryptonGroup2.StateCommon.Border.DrawBorders = CType((((PaletteDrawBorders.Top Or PaletteDrawBorders.Bottom) Or PaletteDrawBorders.Left) Or PaletteDrawBorders.Right), PaletteDrawBorders)
         KryptonGroup2.StateCommon.Border.Rounding = 7F
@@ -375,12 +375,12 @@ Partial Public NotInheritable Class MajUsersProfil
     End Sub
     Friend WithEvents dBindElementsDispo As BindingSource
     Friend WithEvents dGrid_ElementsDispo As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
-    Friend WithEvents btnAjouterDroit As KryptonButton
+    Friend WithEvents btnAjouterUser As KryptonButton
     Friend WithEvents dGrid_ElementsRattachees As GallaTor.Winforms.KryptonToolkit.Controls.DataGridView
     Friend WithEvents dBindElementsRattaches As BindingSource
     Friend WithEvents dBindProfil As BindingSource
     Friend WithEvents txtNomProfil As LabeledTextBox
-    Friend WithEvents btnRetirerDroit As KryptonButton
+    Friend WithEvents btnRetirerUser As KryptonButton
     Friend WithEvents KryptonSplitContainer1 As KryptonSplitContainer
     Friend WithEvents KryptonGroup1 As KryptonGroup
     Friend WithEvents KryptonGroup2 As KryptonGroup

@@ -81,11 +81,11 @@ Public NotInheritable Class MajUsersProfil
 
     End Sub
 
-    Private Sub btnAjouterDroit_Click(sender As Object, e As EventArgs) Handles btnAjouterDroit.Click
+    Private Sub btnAjouterUser_Click(sender As Object, e As EventArgs) Handles btnAjouterUser.Click
         AjouterElement()
     End Sub
 
-    Private Sub btnRetirerDroit_Click(sender As Object, e As EventArgs) Handles btnRetirerDroit.Click
+    Private Sub btnRetirerUser_Click(sender As Object, e As EventArgs) Handles btnRetirerUser.Click
         RetirerElement()
     End Sub
 
@@ -127,8 +127,8 @@ Public NotInheritable Class MajUsersProfil
     End Sub
 
     Private Sub MajAffiche()
-        Me.btnAjouterDroit.Enabled = dBindElementsDispo.Current IsNot Nothing
-        Me.btnRetirerDroit.Enabled = dBindElementsRattaches.Current IsNot Nothing
+        Me.btnAjouterUser.Enabled = dBindElementsDispo.Current IsNot Nothing
+        Me.btnRetirerUser.Enabled = dBindElementsRattaches.Current IsNot Nothing
         Me.btnRetirerTout.Enabled = dBindElementsRattaches.Count > 0
 
         Me.btnAnnuler.Enabled = Me._ElementsSelect IsNot Nothing
@@ -271,11 +271,11 @@ Public NotInheritable Class MajUsersProfil
         Me.StatusSetInfo(FormIcons.Import, "Chargement des utilisateurs rattachables ...")
     End Sub
 
-    Private Sub dBind_RecusRattachees_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
+    Private Sub dBindElementsRattaches_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsRattaches.CurrentChanged
         MajAffiche()
     End Sub
 
-    Private Sub dBindCommandesEnCours_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
+    Private Sub dBindElementsDispo_CurrentChanged(sender As Object, e As EventArgs) Handles dBindElementsDispo.CurrentChanged
         MajAffiche()
     End Sub
 
