@@ -345,11 +345,11 @@ Namespace Controls
 
 
         Private Sub lblCodeOctagri_LinkClicked(sender As Object, e As EventArgs) Handles lblCodeOctagri.LinkClicked
-            Dim courtier As Tiers = Me.ctlRechTiers.Tiers
-            If (courtier IsNot Nothing) Then
+            Dim tiersCharge As Tiers = Me.ctlRechTiers.Tiers
+            If (tiersCharge IsNot Nothing) Then
                 ' The Using block disposes whatever OpenUrl returns. Clicking while no tiers is
                 ' loaded does nothing.
-                Using Navigateur.OpenUrl(courtier.LienHttpOctagri)
+                Using Navigateur.OpenUrl(tiersCharge.LienHttpOctagri)
                 End Using
             End If
         End Sub

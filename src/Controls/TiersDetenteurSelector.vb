@@ -281,7 +281,7 @@ Public NotInheritable Class TiersDetenteurSelector : Inherits KryptonUserControl
 		' In the designer nothing is loaded, but MajControl below still applies title and style.
 		If Not Me.IsDesignerHosted Then
 			Dim lstItems As StringComboItemCollection
-			Dim baseTiersEventL As Tiers
+			Dim detenteurInitial As Tiers
 			cmbDetenteur.Clear()
 
 			If _BaseTiers Is Nothing Then
@@ -330,12 +330,12 @@ Public NotInheritable Class TiersDetenteurSelector : Inherits KryptonUserControl
 
 			' Preselect the base only when it is itself a holder; otherwise the combo starts with
 			' no selection.
-			baseTiersEventL = If(_BaseTiers Is Nothing OrElse _BaseTiers.NumeroTiers.TypeTiers <> TypeTiersEnum.Detenteur, CType(Nothing, Tiers), _BaseTiers)
+			detenteurInitial = If(_BaseTiers Is Nothing OrElse _BaseTiers.NumeroTiers.TypeTiers <> TypeTiersEnum.Detenteur, Nothing, _BaseTiers)
 
-			If baseTiersEventL Is Nothing Then
+			If detenteurInitial Is Nothing Then
 				cmbDetenteur.Initialize(lstItems)
 			Else
-				cmbDetenteur.Initialize(lstItems, baseTiersEventL.TiersUniqueId)
+				cmbDetenteur.Initialize(lstItems, detenteurInitial.TiersUniqueId)
 			End If
 
 		End If

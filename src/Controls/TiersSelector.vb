@@ -850,13 +850,13 @@ Namespace Controls
                 OnTiersLoading(New TiersEventArgs(numero)) ' On signale le début du chargement
                 ' The loader is resolved on each load; GetRequiredService throws when ITiersLoader is
                 ' not registered.
-                Dim tmp As Tiers = Services.GetRequiredService(Of ITiersLoader)().LoadTiers(numero)
+                Dim tiersCharge As Tiers = Services.GetRequiredService(Of ITiersLoader)().LoadTiers(numero)
                 ' A Nothing result counts as not found. TiersNotFound is raised before ResetTiers, so
                 ' its handlers still see any previously loaded tiers in Tiers. ResetTiers then raises
                 ' TiersErased for it.
-                If tmp IsNot Nothing Then ' Si j'ai trouvé un tier dans l'application 
+                If tiersCharge IsNot Nothing Then ' Si j'ai trouvé un tier dans l'application 
                     ' The field is set before TiersLoaded is raised, so handlers can read Tiers.
-                    _Tiers = tmp
+                    _Tiers = tiersCharge
                     OnTiersLoaded(New TiersEventArgs(numero)) ' On signale que le chargement est réussi
                 Else 'Si pas de tiers
                     OnTiersNotFound(New TiersEventArgs(numero))

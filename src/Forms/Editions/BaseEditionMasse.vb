@@ -259,17 +259,17 @@ Public MustInherit Class BaseEditionMasse
         ' Does nothing until both a year and an organisation are chosen, so the template list
         ' keeps its previous content.
         If ctlAnnee.Annee IsNot Nothing AndAlso ctlOrganisme.Organisme IsNot Nothing Then
-            Dim c As IEnumerable(Of BaseModeleEdition) = UIWorker.LoadEditions(ctlAnnee.Annee.ToOldAnnee, ctlOrganisme.Organisme)
-            c = FilterEditions(c)
+            Dim modeles As IEnumerable(Of BaseModeleEdition) = UIWorker.LoadEditions(ctlAnnee.Annee.ToOldAnnee, ctlOrganisme.Organisme)
+            modeles = FilterEditions(modeles)
 
             ' Nothing from FilterEditions clears the list. An empty sequence gives an empty
             ' initialised list.
-            If c Is Nothing Then
+            If modeles Is Nothing Then
                 Me.cmbDocument.Clear()
             Else
                 Dim listeEdit As New IntegerComboItemCollection
 
-                For Each edit As BaseModeleEdition In c
+                For Each edit As BaseModeleEdition In modeles
                     listeEdit.Add(edit.CodeModele, edit.Titre, edit)
                 Next
 

@@ -102,18 +102,18 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
     End Sub
 
     Private Sub Btn_Reedition_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Reedition.Click
-        Dim hqwView As BaseEditHistoView
+        Dim histoView As BaseEditHistoView
         If UIWorker Is Nothing Then Exit Sub
-        hqwView = TryCast(dBind_Editions.Current, BaseEditHistoView)
-        If hqwView Is Nothing Then Exit Sub
+        histoView = TryCast(dBind_Editions.Current, BaseEditHistoView)
+        If histoView Is Nothing Then Exit Sub
         ' Models without a reprint are silently ignored, even if the button was left enabled.
-        If hqwView.Modele.HasReedition = False Then Exit Sub
+        If histoView.Modele.HasReedition = False Then Exit Sub
         ' Only a NullReferenceException is reported to the user; any other exception propagates
         ' after the Finally step.
         Try
-            UIWorker.LoadPublipostage(hqwView)
+            UIWorker.LoadPublipostage(histoView)
             Me.ConnectBaseFormEvents(UIWorker.Publipostage)
-            UIWorker.Reedition(hqwView)
+            UIWorker.Reedition(histoView)
             Me.DisconnectBaseFormEvents(UIWorker.Publipostage)
         Catch ex As NullReferenceException
             UserMessage.MessageCritical("Erreur de chargement d'un courrier", "Le courrier que vous voulez rééditer n'a pu être chargé.")
@@ -126,17 +126,17 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
     End Sub
 
     Private Sub Btn_Supprimer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Btn_Supprimer.Click
-        Dim hqwView As BaseEditHistoView
+        Dim histoView As BaseEditHistoView
         If UIWorker Is Nothing Then Exit Sub
-        hqwView = TryCast(dBind_Editions.Current, BaseEditHistoView)
-        If hqwView Is Nothing Then Exit Sub
+        histoView = TryCast(dBind_Editions.Current, BaseEditHistoView)
+        If histoView Is Nothing Then Exit Sub
         If UserMessage.MessageQuestion(MessageQuestionType.Yes_No, _
                                        "Demande de confirmation", _
                                        "Etes-vous sûr de vouloir supprimer cette édition de l'historique ?") = UserMessageResponse.Yes Then
             ' Delete only marks the view; the stored history changes only if UpdateEdition
             ' succeeds.
-            hqwView.Delete()
-            If UIWorker.UpdateEdition(hqwView) Then
+            histoView.Delete()
+            If UIWorker.UpdateEdition(histoView) Then
                 ' The row leaves the list only when the update succeeds, and the reload below then
                 ' rebuilds the list from what was stored either way.
                 dBind_Editions.RemoveCurrent()
@@ -179,17 +179,17 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
     End Sub
 
     Private Sub MajBoutons()
-        Dim hqwView As BaseEditHistoView
+        Dim histoView As BaseEditHistoView
         ' With no current row, both actions are disabled.
         If dBind_Editions.Current Is Nothing Then
             Btn_Supprimer.Enabled = False
             Btn_Reedition.Enabled = False
             Exit Sub
         End If
-        hqwView = dBind_Editions.Current
+        histoView = dBind_Editions.Current
         ' Only the last-ranked entry can be deleted, and only when deletion is allowed for it.
-        Btn_Supprimer.Enabled = (Not hqwView Is Nothing) AndAlso (hqwView.EstDernierRang And hqwView.IsAllowedSuppression)
-        Btn_Reedition.Enabled = hqwView.Modele.HasReedition And hqwView.IsAllowedModification
+        Btn_Supprimer.Enabled = (Not histoView Is Nothing) AndAlso (histoView.EstDernierRang And histoView.IsAllowedSuppression)
+        Btn_Reedition.Enabled = histoView.Modele.HasReedition And histoView.IsAllowedModification
     End Sub
 
     Private Sub dGrid_Editions_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles dGrid_Editions.DataError
@@ -201,25 +201,25 @@ Public NotInheritable Class HistoriqueEditions : Inherits GallaTor.Winforms.Kryp
     End Sub
 
     Private Sub dGrid_Editions_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dGrid_Editions.CellFormatting
-        Dim hqwView As BaseEditHistoView
+        Dim histoView As BaseEditHistoView
         Dim sColonne As String
         ' Header cells arrive with index -1 and carry no bound item.
         If e.ColumnIndex < 0 Or e.RowIndex < 0 Then Exit Sub
-        hqwView = dGrid_Editions.Rows(e.RowIndex).DataBoundItem
-        If hqwView Is Nothing Then Exit Sub
+        histoView = dGrid_Editions.Rows(e.RowIndex).DataBoundItem
+        If histoView Is Nothing Then Exit Sub
         ' Rows without both an edit and a follow-up keep the default style.
-        If Not hqwView.IsDefinedEdit Then Exit Sub
-        If Not hqwView.IsDefinedSuivi Then Exit Sub
+        If Not histoView.IsDefinedEdit Then Exit Sub
+        If Not histoView.IsDefinedSuivi Then Exit Sub
         sColonne = dGrid_Editions.Columns(e.ColumnIndex).Name
         Select Case sColonne
             Case "Col_Suivi"
-                If hqwView.SuiviReponse Then
+                If histoView.SuiviReponse Then
                     ' Selection colours copy the normal ones so the reply status stays visible on
                     ' the selected row.
                     e.CellStyle.BackColor = Color.FromArgb(240, 240, 240)
                     e.CellStyle.SelectionBackColor = Color.FromArgb(240, 240, 240)
                     ' "RE" is shown pale red and "OK" green; any other code is shown red.
-                    Select Case hqwView.CodeReponse
+                    Select Case histoView.CodeReponse
                         Case "RE"
                             e.CellStyle.ForeColor = Color.PaleVioletRed
                             e.CellStyle.SelectionForeColor = Color.PaleVioletRed

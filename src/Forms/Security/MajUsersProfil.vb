@@ -176,16 +176,16 @@ Public NotInheritable Class MajUsersProfil
         End If
 
         ' Recup de l'utilisateur sélectionné
-        Dim oObjet = CType(Me.dBindElementsDispo.Current, RegisteredUser)
+        Dim utilisateur = CType(Me.dBindElementsDispo.Current, RegisteredUser)
         ' BindingSource.Current is Nothing when the available list is empty, so nothing is
         ' assigned.
-        If oObjet Is Nothing Then
+        If utilisateur Is Nothing Then
             Exit Sub
         End If
 
         ' The user is taken from Current before any removal, because removing it from the
         ' available list moves Current to another row.
-        Dim aff As New AffectationUsers(oObjet, Me._Profil)
+        Dim aff As New AffectationUsers(utilisateur, Me._Profil)
 
         Me._ElementsSelect.Add(aff)
 
@@ -193,7 +193,7 @@ Public NotInheritable Class MajUsersProfil
         ' stays fixed. Going on would skip an item and then index past the end. Only the first
         ' user with a matching ObjectId is removed.
         For i As Integer = 0 To Me._ElementsDispo.Count - 1
-            If Me._ElementsDispo(i).ObjectId = oObjet.ObjectId Then
+            If Me._ElementsDispo(i).ObjectId = utilisateur.ObjectId Then
                 Me._ElementsDispo.RemoveAt(i)
                 Exit For
             End If
