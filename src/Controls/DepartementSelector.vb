@@ -407,10 +407,7 @@ Namespace Controls.Design
 #Enable Warning CA1065 ' Ne pas lever d'exceptions pour les propri�t�s de l'espace de noms
             Get
                 Dim actions As New DesignerActionListCollection()
-                Dim sl As DepartementSelectorActionList
-
-                sl = New DepartementSelectorActionList(Me.Control)
-                actions.Add(sl)
+                actions.Add(New DepartementSelectorActionList(Me.Control))
                 Return actions
             End Get
         End Property
@@ -479,7 +476,7 @@ Namespace Controls.Design
             actions.Add(New DesignerActionHeaderItem("Apparence", "Apparence"))
             ' NameOf yields only the member name. That name must match a property of this action
             ' list, which is read and written through it.
-            actions.Add(New DesignerActionPropertyItem(NameOf(ExtendedTiersSelector.BackStyleType), NameOf(ExtendedTiersSelector.BackStyleType), "Apparence", "D�finissez le style fond du contr�le"))
+            actions.Add(New DesignerActionPropertyItem(NameOf(DepartementSelector.BackStyleType), NameOf(DepartementSelector.BackStyleType), "Apparence", "D�finissez le style fond du contr�le"))
             actions.Add(New DesignerActionPropertyItem(NameOf(DepartementSelector.ListeEnabled), NameOf(DepartementSelector.ListeEnabled), "Apparence", "D�finissez si le contr�le est activ�"))
             actions.Add(New DesignerActionPropertyItem(NameOf(DepartementSelector.ShowLabel), NameOf(DepartementSelector.ShowLabel), "Apparence", "D�finissez si le titre est affich�"))
             actions.Add(New DesignerActionPropertyItem(NameOf(DepartementSelector.Titre), NameOf(DepartementSelector.Titre), "Apparence", "Titre affich�"))

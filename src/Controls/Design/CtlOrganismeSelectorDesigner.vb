@@ -110,8 +110,7 @@ Namespace Controls.Design
                 Dim actionListCollection As New DesignerActionListCollection
                 ' Control is the OrganismeSelector being designed. The collection is rebuilt on
                 ' every read, so the list holds no state of its own.
-                Dim actionList As New OrganismeSelectorActionList(Control)
-                actionListCollection.Add(actionList)
+                actionListCollection.Add(New OrganismeSelectorActionList(Control))
                 Return actionListCollection
             End Get
         End Property

@@ -91,8 +91,7 @@ Namespace Controls.Design
                 Dim actionListCollection As New DesignerActionListCollection
                 ' Control is the TiersDetenteurSelector being designed, and a new list is built on
                 ' each read.
-                Dim actionList As New TiersDetenteurSelectorActionList(Control)
-                actionListCollection.Add(actionList)
+                actionListCollection.Add(New TiersDetenteurSelectorActionList(Control))
                 Return actionListCollection
             End Get
         End Property

@@ -94,8 +94,7 @@ Namespace Controls.Design
                 Dim actionListCollection As New DesignerActionListCollection
                 ' Control is the TiersSelector being designed, and the list is rebuilt on every
                 ' read.
-                Dim actionList As New TiersSelectorActionList(Control)
-                actionListCollection.Add(actionList)
+                actionListCollection.Add(New TiersSelectorActionList(Control))
                 Return actionListCollection
             End Get
         End Property

@@ -28,10 +28,7 @@ Namespace Controls.Design
 #Enable Warning CA1065 ' Ne pas lever d'exceptions pour les propri�t�s de l'espace de noms
             Get
                 Dim actions As New DesignerActionListCollection()
-                Dim sl As ExtendedTiersSelectorActionList
-
-                sl = New ExtendedTiersSelectorActionList(Me.Control)
-                actions.Add(sl)
+                actions.Add(New ExtendedTiersSelectorActionList(Me.Control))
                 Return actions
             End Get
         End Property

@@ -353,8 +353,8 @@ Public MustInherit Class BaseEditionMasse
     End Sub
 
     Protected Sub UpdateDepartement(dept As Departement)
-        ' A zero department clears the selector instead of initialising it.
-        If dept = 0 Then
+        ' An undefined department clears the selector instead of initialising it.
+        If dept = Departement.NonDefini Then
             Me.ctlDepartement.Clear()
         Else
             Me.ctlDepartement.InitializeFromZone(dept)

@@ -87,10 +87,9 @@ Public NotInheritable Class GestionProfils
 
 	End Sub
 	Private Sub dGrid_Profils_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dGrid_Profils.CellDoubleClick
-		' Index 3 is col_NombreUtilisateurs, the fourth column of the grid, so this must follow
-		' any column reordering. Every other cell, header cells included, opens the rights dialog
-		' for the current row.
-		If e.ColumnIndex = 3 Then
+		' The user count column opens the users dialog. Every other cell, header cells included,
+		' opens the rights dialog for the current row.
+		If e.ColumnIndex = col_NombreUtilisateurs.Index Then
 			ModifierUsers()
 		Else
 			ModifierDroits()

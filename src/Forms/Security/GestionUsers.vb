@@ -67,10 +67,9 @@ Public NotInheritable Class GestionUsers
     End Sub
 
     Private Sub dGrid_Utilisateurs_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dGrid_Utilisateurs.CellDoubleClick
-        ' Index 5 is col_NombreProfils, the sixth column in the designer's AddRange; reordering
-        ' the columns changes which cell opens the profiles dialog. Every other column, and the
-        ' row header (-1), opens the user dialog.
-        If e.ColumnIndex = 5 Then
+        ' The profile count column opens the profiles dialog. Every other column, and the row
+        ' header (-1), opens the user dialog.
+        If e.ColumnIndex = col_NombreProfils.Index Then
             ' Modifier le profil de l'utilisateur
             ModifierProfils()
         Else
