@@ -299,13 +299,13 @@ Public MustInherit Class BaseEditionMasse
                 UIWorker.LoadPublipostage(model, ctlAnnee.Annee.ToOldAnnee)
                 ' The box is shown only when the mailing supports tracking and lets the user
                 ' choose. Otherwise tracking follows ShowSuiviReponse without being shown.
-                If _UIWorker.Publipostage.AvecSuiviReponse Then
-                    If _UIWorker.Publipostage.AutoriseChoixSuivi Then
-                        Me.ckSuiviReponse.Visible = _UIWorker.ShowSuiviReponse
-                        Me.ckSuiviReponse.Checked = _UIWorker.ShowSuiviReponse
+                If UIWorker.Publipostage.AvecSuiviReponse Then
+                    If UIWorker.Publipostage.AutoriseChoixSuivi Then
+                        Me.ckSuiviReponse.Visible = UIWorker.ShowSuiviReponse
+                        Me.ckSuiviReponse.Checked = UIWorker.ShowSuiviReponse
                     Else
                         Me.ckSuiviReponse.Visible = False
-                        Me.ckSuiviReponse.Checked = _UIWorker.ShowSuiviReponse
+                        Me.ckSuiviReponse.Checked = UIWorker.ShowSuiviReponse
                     End If
                 Else
                     Me.ckSuiviReponse.Visible = False
